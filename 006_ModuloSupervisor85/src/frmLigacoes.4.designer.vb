@@ -1,0 +1,4 @@
+Partial Class frmLigacoes
+    Inherits System.Windows.Forms.Form
+
+End Class
