@@ -136,7 +136,7 @@ namespace NorviTix {
     [TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl)]
     [ClassInterface(ClassInterfaceType.None)]
     [ComSourceInterfaces(typeof(NorviTix._DNCTWavRecordEvents))]
-    public class VELRETORWavRecordClass : _DNCTWavRecord, VELRETORWavRecord, _DNCTWavRecordEvents_Event {
+    public partial class VELRETORWavRecordClass : _DNCTWavRecord, VELRETORWavRecord, _DNCTWavRecordEvents_Event {
         
         /// <summary>
         /// Each DispId must match the component's dispatch table. Swapping two numbers would

@@ -67,7 +67,7 @@ Public Class frmConfigurador
         End Set
     End Property
 
-    Public ini As New clsArquivoINI(Application.StartupPath & "\config.ini")
+    Public ini As New IniFile(Application.StartupPath & "\config.ini")
 
     Private Sub LansaroCarregaConfiguracoes()
         'Aabre o arquivo INI , caso exista

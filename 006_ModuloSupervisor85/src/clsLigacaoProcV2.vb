@@ -167,7 +167,7 @@ Public Class clsLigacaoProcV2
                 Dim qtdtempo As Integer = 0
                 If Not myMedia Is Nothing Then
 
-                    Duracao = fnObtemDuracaoFormatada(Convert.ToInt32(myMedia.duration))
+                    Duracao = fnFormataDuração(Convert.ToInt32(myMedia.duration))
                     player.close()
                 End If
 

@@ -130,7 +130,7 @@ Public Class clsLigacaoProcV3
 
     ''' <summary>
     ''' The duration is taken from the name, not the audio. The digits between the last D and the
-    ''' extension dot are the count passed to fnObtemDuracaoFormatada, the same function V2 feeds
+    ''' extension dot are the count passed to fnFormataDuração, the same function V2 feeds
     ''' with the media length in seconds. For example, "D125.wav" passes 125.
     ''' </summary>
     Public Function fnObtemV3_DuracaoLigacao(ByVal arquivo As String) As String
@@ -141,7 +141,7 @@ Public Class clsLigacaoProcV3
             ' Non-numeric text, or a missing D or dot, throws and lands in the Catch, which
             ' returns 00:00:00.
             Dim Dur2 As String = CInt(Duração)
-            Dur2 = fnObtemDuracaoFormatada(Dur2)
+            Dur2 = fnFormataDuração(Dur2)
             Return Dur2
         Catch
             Return "00:00:00"

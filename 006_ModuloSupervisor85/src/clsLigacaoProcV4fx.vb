@@ -82,7 +82,7 @@ Public Class clsLigacaoProcV4fx
         arquivoSV4 = s(5)
         arquivoSV4 = arquivoSV4.Replace("D", "")
         ' "D125" becomes 125; non-numeric text throws.
-        arquivoSV4 = modArquivo.fnObtemDuracaoFormatada(CInt(arquivoSV4))
+        arquivoSV4 = modArquivo.fnFormataDuração(CInt(arquivoSV4))
         Return arquivoSV4
     End Function
 

@@ -380,25 +380,25 @@ Partial Public Class frmAssistente
         If IO.File.Exists(ArquivoDeDados) And ArquivoDeDados.Contains("gravador.mdb") Then
             config.fnSalvaConfig("config", "OEM", "gravador")
             config.fnSalvaConfig("config", "dbType", "MSAccess")
-            Preferencias.TipoDatabase = BancoDados.MSAccess
+            Preferencias.TipoDatabase = tipoBanco.MSAccess
         ElseIf IO.File.Exists(ArquivoDeDados) And ArquivoDeDados.Contains("lansaro.mdb") Then
             config.fnSalvaConfig("config", "OEM", "lansaro")
             config.fnSalvaConfig("config", "dbType", "MSAccess")
-            Preferencias.TipoDatabase = BancoDados.MSAccess
+            Preferencias.TipoDatabase = tipoBanco.MSAccess
 
         ElseIf IO.File.Exists(ArquivoDeDados) And ArquivoDeDados.Contains("gravador.mdf") Then
             config.fnSalvaConfig("config", "OEM", "gravador")
             config.fnSalvaConfig("config", "dbType", "MSSqlServer")
-            Preferencias.TipoDatabase = BancoDados.MSSqlServer
+            Preferencias.TipoDatabase = tipoBanco.MSSqlServer
         ElseIf IO.File.Exists(ArquivoDeDados) And ArquivoDeDados.Contains("lansaro.mdf") Then
             config.fnSalvaConfig("config", "OEM", "lansaro")
             config.fnSalvaConfig("config", "dbType", "MSSqlServer")
-            Preferencias.TipoDatabase = BancoDados.MSSqlServer
+            Preferencias.TipoDatabase = tipoBanco.MSSqlServer
         Else
             'gera config = lansaro, mdb
             config.fnSalvaConfig("config", "OEM", "lansaro")
             config.fnSalvaConfig("config", "dbType", "MSAccess")
-            Preferencias.TipoDatabase = BancoDados.MSAccess
+            Preferencias.TipoDatabase = tipoBanco.MSAccess
         End If
         ' dbFile is saved whatever branch was taken, even for a missing file.
         config.fnSalvaConfig("config", "dbFile", ArquivoDeDados)

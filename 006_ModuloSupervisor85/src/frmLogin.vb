@@ -220,7 +220,7 @@ Public Class frmLogin
                 dr.Close()
                 frmAssistente.sbAlteraTabelaUsuarios()
             Else
-                If Preferencias.TipoDatabase = TipoDBenum.DBmdb Then
+                If Preferencias.TipoDatabase = tipoBanco.MSAccess Then
                     register = "Insert into usuarios( "
                     register = register & "nome,"
                     register = register & "usuario,"
@@ -275,7 +275,7 @@ Public Class frmLogin
                     End Try
 
                     conexao.Close()
-                ElseIf Preferencias.TipoDatabase = TipoDBenum.DBSQL Then
+                ElseIf Preferencias.TipoDatabase = tipoBanco.MSSqlServer Then
                     register = "Insert into usuarios( "
                     register = register & "usuario,"
                     register = register & "senha,"
@@ -369,7 +369,7 @@ Public Class frmLogin
         Dim dr2 As OleDbDataReader
         Dim register As String
         Try
-            If Preferencias.TipoDatabase = TipoDBenum.DBmdb Then
+            If Preferencias.TipoDatabase = tipoBanco.MSAccess Then
                 conexao.ConnectionString = ConexaoGeral
                 conexao.Open()
 

@@ -130,7 +130,7 @@ Module modBasicFunctions
                     ConexaoGeral = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ArquivoDeDados & "; Jet OLEDB:Database Password=SUA_SENHA_AQUI"
                 End If
 
-                Preferencias.TipoDatabase = TipoDB.MDB
+                Preferencias.TipoDatabase = tipoBanco.MSAccess
             Else
                 If ArquivoDeDados.Contains(".mdf") Then
                     ' The ini ServerName replaces SqlServerName only when that is empty or
@@ -148,7 +148,7 @@ Module modBasicFunctions
                     Else
                         ConexaoGeral = "Provider=sqloledb;Data Source=" & SqlServerName & "\sqlexpress;Initial Catalog=gravador;User ID=gravador;Password=SUA_SENHA_AQUI;"
                     End If
-                    Preferencias.TipoDatabase = TipoDB.SQL
+                    Preferencias.TipoDatabase = tipoBanco.MSSqlServer
                 End If
 
             End If

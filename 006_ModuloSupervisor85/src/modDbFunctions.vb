@@ -302,7 +302,7 @@ Module modDbFunctions
             'Cria um comando referente a uma conexao
             cmj.Connection = objConnection
             'seta o texto do comando sql pra conexao
-            If Preferencias.TipoDatabase = TipoDB.MDB Then
+            If Preferencias.TipoDatabase = tipoBanco.MSAccess Then
                 cmj.CommandText = "Alter table usuarios add column nome varchar(250),baixar_ligacoes bit;"
             Else
                 cmj.CommandText = "Alter table usuarios add nome varchar(250) NULL,baixar_ligacoes bit;"

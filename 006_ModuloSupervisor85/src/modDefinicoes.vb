@@ -70,6 +70,12 @@ Module modDefinicoes
 
     Public totalCanais As Long
     ''' <summary>
+    ''' Numbers, extensions and channels whose calls the logged-in user may not see (clsBloqueio).
+    ''' </summary>
+    Public ListaDeTelefoneBloqueio As New List(Of String)
+    Public ListaDeRamalBloqueio As New List(Of String)
+    Public ListaDeCanaisBloqueio As New List(Of String)
+    ''' <summary>
     ''' The members are consecutive positions 0 to 14; inserting or removing a member shifts the
     ''' value of every later one.
     ''' </summary>

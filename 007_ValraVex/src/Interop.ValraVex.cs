@@ -14,7 +14,7 @@ namespace ValraVex
     [Guid("E2BBC47D-C47E-4A9B-B2C2-05823C52E20B")]
     [ComSourceInterfaces("ValraVex._IAudioPlayer3Events\0\0")]
     [ComImport]
-    public class AudioPlayer3Class : IAudioPlayer3, AudioPlayer3, _IAudioPlayer3Events_Event
+    public partial class AudioPlayer3Class : IAudioPlayer3, AudioPlayer3, _IAudioPlayer3Events_Event
     {
         /// <summary>
         /// TypeLibFunc 0x41 combines the restricted and hidden flags, so this member is not exposed
