@@ -25,9 +25,9 @@ Partial Public Class frmAssistente
 
         subform = False
 
-        ' If no dbFile value exists under this instance's CONFIG key in HKLM, End stops the whole
+        ' If ConfigInstancia.ini names no data file (dbFile, which the wizard's apply step writes), End stops the whole
         ' process at once, so closing the wizard before a database is set up exits the program.
-        If fnPegaRegistro(RegistryHive.LocalMachine, "SOFTWARE\GRAVADOR\" + NomeInstancia + "\CONFIG", "dbFile", "") = "" Then
+        If config.fnObtemConfig("config", "dbfile") = "" Then
             End
         End If
     End Sub
@@ -69,8 +69,8 @@ Partial Public Class frmAssistente
 
         End Select
 
-        ArquivoDeDados = fnObtemConfig("config", "dbfile")
-        ddlListaServidores.Text = fnObtemConfig("config", "Servername")
+        ArquivoDeDados = config.fnObtemConfig("config", "dbfile")
+        ddlListaServidores.Text = config.fnObtemConfig("config", "Servername")
 
         txtArquivoDeDados.Text = ArquivoDeDados
 

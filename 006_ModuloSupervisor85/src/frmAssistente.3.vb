@@ -195,7 +195,7 @@ Partial Public Class frmAssistente
 
             ' The id column stays in the query for the command builder's key but is hidden from
             ' view.
-            DataGridView1.Columns(0).Width = 0
+            DataGridView1.Columns(0).Visible = False
             DataGridView1.Columns(1).Width = 60
             DataGridView1.Columns(2).Width = 250
             DataGridView1.Columns(3).Width = 100
@@ -493,7 +493,7 @@ Partial Public Class frmAssistente
         OpenFileDialog1.ReadOnlyChecked = True
         Dim retorno As DialogResult = OpenFileDialog1.ShowDialog
         If retorno = DialogResult.OK Then
-            txtArquivoDeDados.Text = OpenFileDialog1.FileName
+            txtArquivoDeDados.Text = OpenFileDialog1.FileName.Replace("/", "\")
             ' SaveSetting stores the path under the per-user VB program settings in the registry.
             SaveSetting("AssistenteGravadorIP", "Configuracoes", "LocalGravacoes", txtArquivoDeDados.Text)
             If txtArquivoDeDados.Text.ToLower.Contains(".mdb") Then

@@ -78,6 +78,7 @@ Namespace Global.System.Data.OleDb
             Else
                 partes.TryGetValue("Data Source", arquivo)
             End If
+            If arquivo Is Nothing Then arquivo = ""
             If IO.Path.DirectorySeparatorChar = "/"c Then arquivo = arquivo.Replace("\"c, "/"c)
             Return arquivo
         End Function
