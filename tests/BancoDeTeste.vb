@@ -19,6 +19,9 @@ Public Class BancoDeTeste
         Dim esquema As String = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "schema.sql"))
         Executa(esquema)
         ModuloSupervisor85.modDefinicoes.ConexaoGeral = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Arquivo & "; Jet OLEDB:Database Password=x"
+        ' The program's own form of the path, with \ before the file name.
+        ModuloSupervisor85.modDefinicoes.ArquivoDeDados = Pasta & "\gravador.mdb"
+        ModuloSupervisor85.modDefinicoes.usuarioLogado = ""
     End Sub
 
     ''' <summary>Runs SQL on the file directly, outside the program.</summary>
@@ -48,6 +51,7 @@ Public Class BancoDeTeste
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        Telas.FechaTodas()
         Try
             IO.Directory.Delete(Pasta, True)
         Catch

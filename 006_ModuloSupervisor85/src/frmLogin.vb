@@ -126,6 +126,7 @@ Public Class frmLogin
 
             frmPrincipal.tmrVerificaLogados.Enabled = True
             usuarioLogado = ddlUsuarios.Text
+            sbCarregaBloqueios(usuarioLogado)
             Me.Close()
         Else
             MsgBox("Senha inválida", MsgBoxStyle.Exclamation, "Supervisor 8.5 (Acesso)")

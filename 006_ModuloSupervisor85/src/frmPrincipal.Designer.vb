@@ -54,7 +54,6 @@ Partial Class frmPrincipal
         '
         'MenuToolStripMenuItem
         '
-        Me.MenuToolStripMenuItem.DropDown = Me.ContextMenuStrip2
         Me.MenuToolStripMenuItem.Name = "MenuToolStripMenuItem"
         Me.MenuToolStripMenuItem.Size = New System.Drawing.Size(50, 20)
         Me.MenuToolStripMenuItem.Text = "&Menu"

@@ -66,6 +66,11 @@ Public Class frmPrincipal
         Me.Activate()
     End Sub
 
+    ''' <summary>The window's Menu opens the same menu as the tray icon.</summary>
+    Private Sub MenuToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuToolStripMenuItem.Click
+        ContextMenuStrip2.Show(MenuStrip1, New Point(0, MenuStrip1.Height))
+    End Sub
+
     Private Sub ConfiguracoesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfiguracoesToolStripMenuItem.Click
         frmAssistente.Show()
     End Sub
@@ -115,6 +120,7 @@ Public Class frmPrincipal
             tile.k = 85
             tile.indice = i
             tile.figuraAtual = tipo
+            tile.fnMudaFigura(tipo, 0)
             tile.fnAlteraNomeCanal(nome)
             canalStatus(i).indice = i
             canalStatus(i).nome = nome

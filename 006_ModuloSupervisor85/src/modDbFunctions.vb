@@ -380,4 +380,28 @@ Module modDbFunctions
         End Try
     End Function
 
+    ''' <summary>
+    ''' Fills the block lists (clsBloqueio) from the user's row: the extensions in ramal and the
+    ''' numbers in telefone that the setup wizard saved, separated by commas, semicolons or spaces.
+    ''' </summary>
+    Public Sub sbCarregaBloqueios(ByVal usuario As String)
+        ListaDeTelefoneBloqueio.Clear()
+        ListaDeRamalBloqueio.Clear()
+        Try
+            Using conexao As New OleDbConnection(ConexaoGeral)
+                conexao.Open()
+                Dim comando As New OleDbCommand("select ramal, telefone from usuarios where usuario = ?", conexao)
+                comando.Parameters.AddWithValue("?", If(usuario, ""))
+                Dim leitor As OleDbDataReader = comando.ExecuteReader()
+                If leitor.Read() Then
+                    Dim separadores() As Char = {","c, ";"c, " "c}
+                    ListaDeRamalBloqueio.AddRange(leitor(0).ToString().Split(separadores, StringSplitOptions.RemoveEmptyEntries))
+                    ListaDeTelefoneBloqueio.AddRange(leitor(1).ToString().Split(separadores, StringSplitOptions.RemoveEmptyEntries))
+                End If
+            End Using
+        Catch ex As Exception
+            fnSalvaLog(vbNewLine & " ->" & ex.Message, Application.StartupPath & "\Supervisor.log", True, True, "Supervisor85")
+        End Try
+    End Sub
+
 End Module

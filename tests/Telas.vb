@@ -1,0 +1,82 @@
+Imports System.Reflection
+
+''' <summary>
+''' Helpers for driving the program's windows: answering the dialogs a call opens, calling a
+''' window's own private handlers, and closing every window a test left open.
+''' </summary>
+Public Module Telas
+
+    ''' <summary>
+    ''' Runs acao while a timer answers each modal dialog that opens (types resposta into its text
+    ''' box, when given, and accepts it). Returns each dialog's caption and message.
+    ''' </summary>
+    Public Function RespondeDialogos(ByVal acao As Action, Optional ByVal resposta As String = Nothing) As List(Of String)
+        Dim vistos As New List(Of String)
+        Dim antes As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
+        Using relogio As New Timer With {.Interval = 150}
+            AddHandler relogio.Tick,
+                Sub()
+                    For Each dialogo As Form In Application.OpenForms.Cast(Of Form).ToList()
+                        If antes.Contains(dialogo) OrElse Not dialogo.Modal Then Continue For
+                        Dim campo As FieldInfo = dialogo.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                        vistos.Add(dialogo.Text & "|" & If(campo Is Nothing, "", CStr(campo.GetValue(dialogo))))
+                        If resposta IsNot Nothing Then
+                            For Each caixa As TextBox In Descendentes(dialogo).OfType(Of TextBox)()
+                                caixa.Text = resposta
+                            Next
+                        End If
+                        If dialogo.AcceptButton IsNot Nothing Then
+                            dialogo.AcceptButton.PerformClick()
+                        Else
+                            dialogo.DialogResult = DialogResult.OK
+                        End If
+                    Next
+                End Sub
+            relogio.Start()
+            acao()
+        End Using
+        Return vistos
+    End Function
+
+    Public Function Descendentes(ByVal pai As Control) As IEnumerable(Of Control)
+        Dim todos As New List(Of Control)
+        For Each filho As Control In pai.Controls
+            todos.Add(filho)
+            todos.AddRange(Descendentes(filho))
+        Next
+        Return todos
+    End Function
+
+    ''' <summary>Calls a (private) method of the program's object by name.</summary>
+    Public Function Chama(ByVal alvo As Object, ByVal metodo As String, ParamArray args() As Object) As Object
+        Return alvo.GetType().GetMethod(metodo, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(alvo, args)
+    End Function
+
+    ''' <summary>Lets queued window messages run until condicao holds or segundos pass.</summary>
+    Public Function Espera(ByVal condicao As Func(Of Boolean), Optional ByVal segundos As Double = 5) As Boolean
+        Dim limite As DateTime = Now.AddSeconds(segundos)
+        While Now < limite
+            Application.DoEvents()
+            If condicao() Then Return True
+            Threading.Thread.Sleep(20)
+        End While
+        Return condicao()
+    End Function
+
+    ''' <summary>
+    ''' Disposes every window and the program's default instances, without their closing handlers
+    ''' (the wizard's ends the process when no data file is set).
+    ''' </summary>
+    Public Sub FechaTodas()
+        For Each janela As Form In Application.OpenForms.Cast(Of Form).ToList()
+            janela.Dispose()
+        Next
+        With Global.ModuloSupervisor85.My.MyProject.Forms
+            .frmPrincipal = Nothing
+            .frmLogin = Nothing
+            .frmAssistente = Nothing
+            .frmAudio = Nothing
+        End With
+    End Sub
+
+End Module
