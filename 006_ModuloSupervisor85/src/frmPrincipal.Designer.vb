@@ -21,8 +21,7 @@ Partial Class frmPrincipal
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmPrincipal))
-        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
-        Me.MenuToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.cmdMenu = New System.Windows.Forms.Button()
         Me.ContextMenuStrip2 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.ExibirToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.LigacoesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -39,24 +38,20 @@ Partial Class frmPrincipal
         Me.tmrVerificaLogados = New System.Windows.Forms.Timer(Me.components)
         Me.FlowLayoutPanel1 = New System.Windows.Forms.FlowLayoutPanel()
         Me.TextBox1 = New System.Windows.Forms.TextBox()
-        Me.MenuStrip1.SuspendLayout()
         Me.ContextMenuStrip2.SuspendLayout()
         Me.StatusStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
-        'MenuStrip1
+        'cmdMenu
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuToolStripMenuItem})
-        Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
-        Me.MenuStrip1.Name = "MenuStrip1"
-        Me.MenuStrip1.Size = New System.Drawing.Size(784, 24)
-        Me.MenuStrip1.TabIndex = 0
-        '
-        'MenuToolStripMenuItem
-        '
-        Me.MenuToolStripMenuItem.Name = "MenuToolStripMenuItem"
-        Me.MenuToolStripMenuItem.Size = New System.Drawing.Size(50, 20)
-        Me.MenuToolStripMenuItem.Text = "&Menu"
+        Me.cmdMenu.Dock = System.Windows.Forms.DockStyle.Top
+        Me.cmdMenu.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdMenu.Location = New System.Drawing.Point(0, 0)
+        Me.cmdMenu.Name = "cmdMenu"
+        Me.cmdMenu.Size = New System.Drawing.Size(784, 24)
+        Me.cmdMenu.TabIndex = 0
+        Me.cmdMenu.Text = "&Menu"
+        Me.cmdMenu.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'ContextMenuStrip2
         '
@@ -176,15 +171,12 @@ Partial Class frmPrincipal
         Me.Controls.Add(Me.FlowLayoutPanel1)
         Me.Controls.Add(Me.TextBox1)
         Me.Controls.Add(Me.StatusStrip1)
-        Me.Controls.Add(Me.MenuStrip1)
+        Me.Controls.Add(Me.cmdMenu)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.KeyPreview = True
-        Me.MainMenuStrip = Me.MenuStrip1
         Me.Name = "frmPrincipal"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Supervisor 8.5"
-        Me.MenuStrip1.ResumeLayout(False)
-        Me.MenuStrip1.PerformLayout()
         Me.ContextMenuStrip2.ResumeLayout(False)
         Me.StatusStrip1.ResumeLayout(False)
         Me.StatusStrip1.PerformLayout()
@@ -193,8 +185,7 @@ Partial Class frmPrincipal
 
     End Sub
 
-    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
-    Friend WithEvents MenuToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmdMenu As System.Windows.Forms.Button
     Friend WithEvents ContextMenuStrip2 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents ExibirToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LigacoesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -42,6 +42,23 @@ Public Class frmPrincipal
         Next
     End Sub
 
+    ''' <summary>
+    ''' Mono gives no input back to a top-level window that was disabled and enabled again, so
+    ''' this window's Enabled (set by the login and the wizard) disables and enables its controls.
+    ''' </summary>
+    Public Shadows Property Enabled As Boolean
+        Get
+            Return _habilitada
+        End Get
+        Set(ByVal value As Boolean)
+            _habilitada = value
+            For Each filho As Control In Controls
+                filho.Enabled = value
+            Next
+        End Set
+    End Property
+    Private _habilitada As Boolean = True
+
     Private Sub frmPrincipal_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         If e.KeyCode = Keys.F11 Then frmAudio.Show()
         If e.KeyCode = Keys.F12 Then TextBox1.Visible = Not TextBox1.Visible
@@ -67,8 +84,8 @@ Public Class frmPrincipal
     End Sub
 
     ''' <summary>The window's Menu opens the same menu as the tray icon.</summary>
-    Private Sub MenuToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuToolStripMenuItem.Click
-        ContextMenuStrip2.Show(MenuStrip1, New Point(0, MenuStrip1.Height))
+    Private Sub cmdMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMenu.Click
+        ContextMenuStrip2.Show(cmdMenu, New Point(0, cmdMenu.Height))
     End Sub
 
     Private Sub ConfiguracoesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfiguracoesToolStripMenuItem.Click
