@@ -136,9 +136,9 @@ Public Class clsDiretorio
 
     Public Function fnObtemNomeArquivoSimples(ByVal arquivoNomeCompleto As String) As String
 
-        ' A path without a backslash is returned whole, because LastIndexOf gives -1 and -1 + 1 =
-        ' 0.
-        Return arquivoNomeCompleto.Substring(arquivoNomeCompleto.LastIndexOf("\") + 1)
+        ' A path without a backslash or slash is returned whole, because LastIndexOf gives -1 and
+        ' -1 + 1 = 0.
+        Return arquivoNomeCompleto.Substring(Math.Max(arquivoNomeCompleto.LastIndexOf("\"), arquivoNomeCompleto.LastIndexOf("/")) + 1)
 
     End Function
 

@@ -25,7 +25,7 @@ Public Class clsGeraListaGravacoes
 
                 ' yyyy_MM_dd becomes the integer yyyyMMdd, so folders and the start date compare
                 ' numerically.
-                ldirDt = CInt(dir.ToString.Replace("_", ""))
+                ldirDt = CInt(dir.Name.Replace("_", ""))
 
                 If ldirDt >= lDTI Then
                     ListaDeDiretorios.Add(dir.FullName)

@@ -58,7 +58,7 @@ Partial Class frmContatos
         Me.Label8 = New System.Windows.Forms.Label()
         Me.cmdPesquisar = New System.Windows.Forms.Button()
         Me.txtPesquisar = New System.Windows.Forms.TextBox()
-        Me.AxNCTWavRecord1 = New AxNorviTix.AxNCTWavRecord()
+        Me.AxNCTWavRecord1 = New AxNorviTix.AxVELRETORWavRecord()
         Me.GroupBox1.SuspendLayout()
         Me.SplitContainer1.Panel1.SuspendLayout()
         Me.SplitContainer1.Panel2.SuspendLayout()
@@ -460,7 +460,7 @@ Partial Class frmContatos
 
     End Sub
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents AxNCTWavRecord1 As AxNorviTix.AxNCTWavRecord
+    Friend WithEvents AxNCTWavRecord1 As AxNorviTix.AxVELRETORWavRecord
     Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
     Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView

@@ -78,7 +78,7 @@ Public Class frmContatos
         Me.DataGridView1.ScrollBars = ScrollBars.Vertical
         ' Widths are set by position, so they depend on the column order of the select above.
         ' Index 0 is the hidden id.
-        Me.DataGridView1.Columns.Item(0).Width = 0
+        Me.DataGridView1.Columns.Item(0).Visible = False
         Me.DataGridView1.Columns.Item(1).Width = 200
         Me.DataGridView1.Columns.Item(2).Width = 55
         Me.DataGridView1.Columns.Item(3).Width = 70

@@ -17,7 +17,7 @@ Partial Class frmLigacoes
         Me.MenuContextoMedia = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.ExportarParaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ArquivoPdfToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
-        Me.AxNCTWavRecord1 = New AxNorviTix.AxNCTWavRecord
+        Me.AxNCTWavRecord1 = New AxNorviTix.AxVELRETORWavRecord
         Me.DataGridView1 = New System.Windows.Forms.DataGridView
         Me.Importancia = New System.Windows.Forms.DataGridViewImageColumn
         Me.NomeAtendente = New System.Windows.Forms.DataGridViewTextBoxColumn

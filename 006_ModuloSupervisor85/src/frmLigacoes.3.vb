@@ -283,7 +283,7 @@ Partial Public Class frmLigacoes
             curriculo = DataGridView1.CurrentRow.Index
             ' Convert.ToInt16 limits the row index to 32767. A target row outside the grid throws,
             ' and the error is only logged, so the selection stays put.
-            DataGridView1.CurrentCell = DataGridView1(2, Convert.ToInt16(curriculo - 2))
+            DataGridView1.CurrentCell = DataGridView1(2, Convert.ToInt16(curriculo - 1))
             flgSlider = True
             BtnPlay_Click(Nothing, Nothing)
         Catch ex As Exception
@@ -507,7 +507,7 @@ Partial Public Class frmLigacoes
         ' Works only with exactly one selected row.
         If Me.DataGridView1.SelectedRows.Count = 1 Then
             ' Unanswered calls have no audio file.
-            If Me.DataGridView1.Item(Me.DataGridView1.Columns("tipo").Index, Me.DataGridView1.CurrentRow.Index).Value = "nao_atendida" Then
+            If Me.DataGridView1.Item(Me.DataGridView1.Columns("Tipo").Index, Me.DataGridView1.CurrentRow.Index).Value = "nao_atendida" Then
                 MsgBox("Esta é uma ligação não atendida, este tipo de registro de ligação não possui arquivo de áudio correspondente.", MsgBoxStyle.Information, "Informação")
                 Exit Sub
             End If

@@ -49,7 +49,7 @@ Partial Public Class frmLigacoes
             Return
         End If
         ' Unanswered calls have no audio file, so nothing is saved for them.
-        If DataGridView1.Item(DataGridView1.Columns("tipo").Index, DataGridView1.CurrentRow.Index).Value = "nao_atendida" Then
+        If DataGridView1.Item(DataGridView1.Columns("Tipo").Index, DataGridView1.CurrentRow.Index).Value = "nao_atendida" Then
             MsgBox("Esta é uma ligação não atendida, este tipo de registro de ligação não possui arquivo de áudio correspondente.", MsgBoxStyle.Information, "Informação")
             Return
         End If
@@ -85,8 +85,8 @@ Partial Public Class frmLigacoes
             End If
 
             ' The dialog suggests a .mp3 name. The .wav is copied under the chosen name and handed
-            ' to the converter, and then any .mp3 with that name in that folder is removed. Errors
-            ' in these steps are swallowed.
+            ' to the converter, and once the .mp3 is there the .wav copy is removed. Errors in
+            ' these steps are swallowed.
             If arquivo.ToLower.Contains(".wav") Then
                 Me.SaveFileDialog1.FileName = Path.ChangeExtension(arquivo, ".mp3")
                 Me.SaveFileDialog1.Title = "Salvar arquivo de ligação..."
@@ -99,7 +99,7 @@ Partial Public Class frmLigacoes
                         converter.fnConverteMidiaPorChamadaAComando(Path.ChangeExtension(Me.SaveFileDialog1.FileName, ".wav"))
 
                         If System.IO.File.Exists(Path.ChangeExtension(Me.SaveFileDialog1.FileName, ".mp3")) Then
-                            Kill(Path.ChangeExtension(Me.SaveFileDialog1.FileName, ".mp3"))
+                            Kill(Path.ChangeExtension(Me.SaveFileDialog1.FileName, ".wav"))
                         End If
 
                     Catch ex As Exception
@@ -300,7 +300,7 @@ Partial Public Class frmLigacoes
                         ' Debug.Print runs only in DEBUG builds. There, a null telefone throws
                         ' before the increment, so the whole row is skipped: no record and no file
                         ' is deleted.
-                        Debug.Print(row.Cells("telefone").Value.ToString)
+                        Debug.Print(row.Cells("Telefone").Value.ToString)
                         ProgressBar1.Increment(1)
                         ' The record is only marked here. Nothing reaches the database until the
                         ' single Update after the loop, so if that Update fails the files are
@@ -370,8 +370,8 @@ Partial Public Class frmLigacoes
             ' File number 1 is fixed, so this fails if another file is already open under that
             ' number.
             FileOpen(1, fName, OpenMode.Output)
-            ' Rows.Count - 2 leaves the last grid row out of the file.
-            For j = 0 To Me.DataGridView1.Rows.Count - 2
+            ' The grid has no new-row line (AllowUserToAddRows is off), so every row is written.
+            For j = 0 To Me.DataGridView1.Rows.Count - 1
 
                 For i = 0 To Me.DataGridView1.Columns.Count - 1
                     Try

@@ -1,5 +1,4 @@
 Imports System.Net.Mail
-Imports Interop.SQLDMO
 Imports System.IO
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
@@ -27,7 +26,7 @@ Partial Public Class frmLigacoes
         End Try
 
         ' Unanswered calls have no recording, so they stop here before any path is built.
-        If DataGridView1.Item(DataGridView1.Columns.Item("tipo").Index, DataGridView1.CurrentRow.Index).Value = "nao_atendida" Then
+        If DataGridView1.Item(DataGridView1.Columns.Item("Tipo").Index, DataGridView1.CurrentRow.Index).Value = "nao_atendida" Then
             MsgBox("Esta é uma ligação não atendida, este tipo de registro de ligação não possui arquivo de áudio correspondente.", vbInformation, "Informação")
             Exit Sub
         End If
@@ -55,7 +54,7 @@ Partial Public Class frmLigacoes
             Try
                 ' The row turns red because the stored name was not found, even if the swapped
                 ' name exists. A negative row index throws and is ignored.
-                DataGridView1.Rows.Item(e.RowIndex).DefaultCellStyle.ForeColor = Color.Red
+                DataGridView1.Rows.Item(DataGridView1.CurrentRow.Index).DefaultCellStyle.ForeColor = Color.Red
             Catch
             End Try
 
@@ -67,7 +66,7 @@ Partial Public Class frmLigacoes
                 DataGridView1.Rows(DataGridView1.CurrentRow.Index).Selected = True
                 If File.Exists(diretorio) = False Then
                     MsgBox("O arquivo selecionado não existe no disco, pode ter sido removido ou possui extensão diferente." & vbCrLf & "Procure por " & diretorio, MsgBoxStyle.Exclamation, "Informações do arquivo selecionado")
-                    DataGridView1.Rows.Item(e.RowIndex).DefaultCellStyle.ForeColor = Color.Red
+                    DataGridView1.Rows.Item(DataGridView1.CurrentRow.Index).DefaultCellStyle.ForeColor = Color.Red
                 Else
                     'Se existe, toca o arquivo
                     Try
@@ -90,7 +89,7 @@ Partial Public Class frmLigacoes
                 Try
 
                     If File.Exists(diretorio) = False Then
-                        DataGridView1.Rows.Item(e.RowIndex).DefaultCellStyle.ForeColor = Color.Red
+                        DataGridView1.Rows.Item(DataGridView1.CurrentRow.Index).DefaultCellStyle.ForeColor = Color.Red
                         MsgBox("O arquivo selecionado não existe no disco, pode ter sido removido ou possui extensão diferente." & vbCrLf & "Procure por " & diretorio, MsgBoxStyle.Exclamation, "Informações do arquivo selecionado")
                         Exit Sub
                     End If
@@ -181,7 +180,7 @@ Partial Public Class frmLigacoes
                     ' be made current before this runs.
                     idlig = DataGridView1.Item(DataGridView1.Columns.Item("Código").Index, DataGridView1.CurrentRow.Index).Value
                     sql = "update ligacoes set ouvida = True where id = ?"
-                    Dim conexao As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ArquivoDeDados & "; Jet OLEDB:Database Password=<db-password>")
+                    Dim conexao As New OleDbConnection(ConexaoGeral)
                     conexao.Open()
 
                     osql.Connection = conexao
@@ -258,7 +257,7 @@ Partial Public Class frmLigacoes
                 ' Extensions longer than four characters and without ">" are cut to their last
                 ' four, e.g. 123456 becomes 3456. The value is written back, so later formatting
                 ' passes find four characters and leave it alone.
-                If DataGridView1.Rows(e.RowIndex).Cells.Item("ramal").Value.ToString.Length > 4 And Not DataGridView1.Rows(e.RowIndex).Cells.Item("ramal").Value.ToString.Contains(">") Then
+                If DataGridView1.Rows(e.RowIndex).Cells.Item("Ramal").Value.ToString.Length > 4 And Not DataGridView1.Rows(e.RowIndex).Cells.Item("Ramal").Value.ToString.Contains(">") Then
 
                     If DataGridView1.Columns(e.ColumnIndex).Name = "Ramal" Then
 
@@ -268,7 +267,7 @@ Partial Public Class frmLigacoes
                         'apaga sozinho o conteudo. Por isso eu teria que pegar dele direto e não pelo
                         'INDEX que ele possui na Grid.
 
-                        DataGridView1.Rows(e.RowIndex).Cells.Item("ramal").Value = DataGridView1.Rows(e.RowIndex).Cells.Item("Ramal").Value.Substring(DataGridView1.Rows(e.RowIndex).Cells.Item("Ramal").Value.Length - 4)
+                        DataGridView1.Rows(e.RowIndex).Cells.Item("Ramal").Value = DataGridView1.Rows(e.RowIndex).Cells.Item("Ramal").Value.Substring(DataGridView1.Rows(e.RowIndex).Cells.Item("Ramal").Value.Length - 4)
                     End If
                 End If
 

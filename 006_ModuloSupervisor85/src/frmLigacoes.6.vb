@@ -347,7 +347,7 @@ Partial Public Class frmLigacoes
             Clipboard.Clear()
             ' The column is found by the name "telefone"; the Clipboard calls need the form's STA
             ' thread.
-            Clipboard.SetText(Convert.ToString(DataGridView1(DataGridView1.Columns("telefone").Index, DataGridView1.CurrentRow().Index).Value))
+            Clipboard.SetText(Convert.ToString(DataGridView1(DataGridView1.Columns("Telefone").Index, DataGridView1.CurrentRow().Index).Value))
         Catch
         End Try
     End Sub
@@ -376,8 +376,51 @@ Partial Public Class frmLigacoes
     End Sub
 
     Private Sub ImportarDiretórioComLigaçõesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportarDiretórioComLigaçõesToolStripMenuItem.Click
-        CaixaImportarDiretorio.ShowDialog()
+        If CaixaImportarDiretorio.ShowDialog() = DialogResult.OK Then
+            fnImportaDiretorio(CaixaImportarDiretorio.SelectedPath)
+            cmdPesquisar_Click(Nothing, Nothing)
+        End If
     End Sub
+
+    ''' <summary>
+    ''' Adds to ligacoes the recordings of the folder's day folders (yyyy_MM_dd) between the search
+    ''' dates, as their file names describe them (clsDiretorio); a recording already in the table is
+    ''' skipped. arquivo holds the day folder and the file name, as for the recorder's own rows.
+    ''' Returns how many calls were added.
+    ''' </summary>
+    Public Function fnImportaDiretorio(ByVal pasta As String) As Integer
+        Dim gravacoes As List(Of clsLigacao) = New clsGeraListaGravacoes().execPesquisar(New clsDiretorio, True, dtInicio.Text, dtFinal.Text, 0, "0", "", pasta)
+        Dim adicionadas As Integer
+        Using conexaoImportacao As New OleDb.OleDbConnection(ConexaoGeral)
+            conexaoImportacao.Open()
+            For Each ligacao As clsLigacao In gravacoes
+                Dim arquivo As String = ligacao.Arquivo.Replace("/", "\")
+                arquivo = arquivo.Substring(arquivo.LastIndexOf("\") - 10)
+                Dim existe As New OleDb.OleDbCommand("select count(*) from ligacoes where arquivo = ?", conexaoImportacao)
+                existe.Parameters.AddWithValue("?", arquivo)
+                If CInt(existe.ExecuteScalar()) > 0 Then Continue For
+                Dim insere As New OleDb.OleDbCommand("insert into ligacoes (importante, ouvida, pa_atendimento, arquivo, tipo, data_lig, hora, duracao, ramal, telefone) values (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", conexaoImportacao)
+                insere.Parameters.AddWithValue("?", False)
+                insere.Parameters.AddWithValue("?", False)
+                insere.Parameters.AddWithValue("?", CInt(ligacao.Canal))
+                insere.Parameters.AddWithValue("?", arquivo)
+                ' The recorder's own values, which the search filters and the list's icons read.
+                Select Case ligacao.Tipo
+                    Case "Originada" : insere.Parameters.AddWithValue("?", "originada")
+                    Case "Não atendida" : insere.Parameters.AddWithValue("?", "nao_atendida")
+                    Case Else : insere.Parameters.AddWithValue("?", "recebida")
+                End Select
+                insere.Parameters.AddWithValue("?", Date.ParseExact(ligacao.Data, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture))
+                insere.Parameters.AddWithValue("?", ligacao.Hora)
+                insere.Parameters.AddWithValue("?", CInt(TimeSpan.Parse(ligacao.Duração).TotalSeconds))
+                insere.Parameters.AddWithValue("?", ligacao.Ramal)
+                insere.Parameters.AddWithValue("?", ligacao.Bina)
+                insere.ExecuteNonQuery()
+                adicionadas += 1
+            Next
+        End Using
+        Return adicionadas
+    End Function
 
 
 End Class

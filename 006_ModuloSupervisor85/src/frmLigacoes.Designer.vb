@@ -84,7 +84,7 @@ Partial Public Class frmLigacoes
     Friend WithEvents chkRecalcularDuracoes As System.Windows.Forms.CheckBox
     Friend WithEvents ddlCanais As System.Windows.Forms.ComboBox
     Friend WithEvents lblCanal As System.Windows.Forms.Label
-    Friend WithEvents AxNCTWavRecord1 As AxNorviTix.AxNCTWavRecord
+    Friend WithEvents AxNCTWavRecord1 As AxNorviTix.AxVELRETORWavRecord
     Friend WithEvents lblIntervalo As System.Windows.Forms.Label
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
@@ -117,7 +117,7 @@ Partial Public Class frmLigacoes
     Friend WithEvents ImportarDiretórioComLigaçõesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CaixaImportarDiretorio As System.Windows.Forms.FolderBrowserDialog
 
-    Private WithEvents AudioPlayer As New ValraVex.AudioPlayer3Class
+    Private WithEvents AudioPlayer As ValraVex.AudioPlayer3 = CreateObject("ValraVex.AudioPlayer3")
     Dim AudioFile As New NCTAudioFile3Lib.AudioFile3Class
     Dim FileSliderBusy As Boolean = False
     Dim Idle As Integer = 0
@@ -147,7 +147,6 @@ Partial Public Class frmLigacoes
 
     Private data As Object
 
-    Private fw As frmPainel
     Private conexao As New OleDbConnection
     Private da As OleDbDataAdapter
     Private ds As DataSet

@@ -318,8 +318,8 @@ Partial Public Class frmLigacoes
             With Me.DataGridView1
                 .Columns("Importancia").DisplayIndex = 0
                 .Columns("direcao").DisplayIndex = 1
-                .Columns("importante").DisplayIndex = 2
-                .Columns("ouvida").DisplayIndex = 3
+                .Columns("Importante").DisplayIndex = 2
+                .Columns("Ouvida").DisplayIndex = 3
                 .Columns("Arquivo").DisplayIndex = 5
                 .Columns("Tipo").DisplayIndex = 6
                 .Columns("Data").DisplayIndex = 7
@@ -341,14 +341,14 @@ Partial Public Class frmLigacoes
             With Me.DataGridView1
                 .Columns("Importancia").Width = 30
                 .Columns("direcao").Width = 30
-                .Columns("importante").Width = 2
-                .Columns("ouvida").Width = 3
+                .Columns("Importante").Width = 5
+                .Columns("Ouvida").Width = 5
                 .Columns("Canal").Width = 40
                 .Columns("Arquivo").Width = 5
                 .Columns("Tipo").Width = 6
                 .Columns("Data").Width = 68
                 .Columns("Hora").Width = 53
-                .Columns("Duração").Width = 0
+                .Columns("Duração").Width = 5
                 .Columns("Ramal").Width = 40
                 .Columns("Telefone").Width = 90
                 .Columns("Contato").Width = 200
@@ -374,7 +374,7 @@ Partial Public Class frmLigacoes
                         .Columns("Canal").Visible = True
                         .Columns("NomeAtendente").Visible = False
                     Else
-                        .Columns("Canal").Width = 0
+                        .Columns("Canal").Width = 5
                         .Columns("Canal").Visible = True
                         .Columns("NomeAtendente").Visible = True
                     End If
@@ -382,9 +382,9 @@ Partial Public Class frmLigacoes
                 End Try
                 .Columns("Importancia").Visible = True
                 .Columns("direcao").Visible = True
-                .Columns("importante").Visible = False
+                .Columns("Importante").Visible = False
                 .Columns("Código").Visible = False
-                .Columns("ouvida").Visible = False
+                .Columns("Ouvida").Visible = False
                 .Columns("Canal").Visible = True
                 .Columns("Arquivo").Visible = False
                 .Columns("Tipo").Visible = False

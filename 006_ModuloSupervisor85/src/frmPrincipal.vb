@@ -88,6 +88,22 @@ Public Class frmPrincipal
         ContextMenuStrip2.Show(cmdMenu, New Point(0, cmdMenu.Height))
     End Sub
 
+    Private Sub LigacoesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LigacoesToolStripMenuItem.Click
+        CanalPesquisaEvento = 0
+        fnAbreLigacoes()
+    End Sub
+
+    ''' <summary>Opens the calls list anew, so that it searches for CanalPesquisaEvento.</summary>
+    Private Sub fnAbreLigacoes()
+        If Application.OpenForms("frmLigacoes") IsNot Nothing Then frmLigacoes.Close()
+        frmLigacoes.Show()
+    End Sub
+
+    Private Sub ContatosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContatosToolStripMenuItem.Click
+        numeroBinaSelecionado = ""
+        frmContatos.Show()
+    End Sub
+
     Private Sub ConfiguracoesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfiguracoesToolStripMenuItem.Click
         frmAssistente.Show()
     End Sub
@@ -196,6 +212,7 @@ Public Class frmPrincipal
 
     Private Sub Canal_PesquisaLigacoes(ByVal canalOrigem As String, ByVal indiceTab As Long)
         CanalPesquisaEvento = indiceTab
+        fnAbreLigacoes()
     End Sub
 
     Private Sub Canal_IniciaEscutaAoVivo(ByVal canalOrigem As String, ByVal indice As Long)

@@ -11,6 +11,17 @@ namespace ValraVex
     [CoClass(typeof(AudioPlayer3Class))]
     public interface AudioPlayer3 : IAudioPlayer3, _IAudioPlayer3Events_Event
     {
+        // Output device, mixer source and meter properties of the player.
+        int devOutputNum { get; set; }
+        int devOutputCount { get; }
+        string devOutputName { get; }
+        int srcOutputNum { get; set; }
+        int srcOutputCount { get; }
+        string srcOutputName { get; }
+        bool srcVolumeEnabled { get; }
+        int srcVolume { get; set; }
+        int LevelDynamicRange { get; set; }
+        int VariantTypeRangeMode { get; set; }
     }
 
     /// <summary>
@@ -33,6 +44,16 @@ namespace ValraVex
     /// </summary>
     public partial class AudioPlayer3Class
     {
+        public virtual extern int devOutputNum { get; set; }
+        public virtual extern int devOutputCount { get; }
+        public virtual extern string devOutputName { get; }
+        public virtual extern int srcOutputNum { get; set; }
+        public virtual extern int srcOutputCount { get; }
+        public virtual extern string srcOutputName { get; }
+        public virtual extern bool srcVolumeEnabled { get; }
+        public virtual extern int srcVolume { get; set; }
+        public virtual extern int LevelDynamicRange { get; set; }
+        public virtual extern int VariantTypeRangeMode { get; set; }
         public virtual extern event _IAudioPlayer3Events_EndArrayPlayEventHandler EndArrayPlay;
         public virtual extern event _IAudioPlayer3Events_EndPlayEventHandler EndPlay;
         public virtual extern event _IAudioPlayer3Events_RequestOnLoadArrayEventHandler RequestOnLoadArray;
