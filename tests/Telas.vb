@@ -24,6 +24,9 @@ Public Module Telas
                             For Each caixa As TextBox In Descendentes(dialogo).OfType(Of TextBox)()
                                 caixa.Text = resposta
                             Next
+                            For Each lista As ComboBox In Descendentes(dialogo).OfType(Of ComboBox)().Where(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
+                                lista.Text = resposta
+                            Next
                         End If
                         If dialogo.AcceptButton IsNot Nothing Then
                             dialogo.AcceptButton.PerformClick()
@@ -37,6 +40,21 @@ Public Module Telas
         End Using
         Return vistos
     End Function
+
+    ''' <summary>A PCM WAV file of a tone: 8 kHz, 8-bit mono.</summary>
+    Public Sub CriaWav(ByVal caminho As String, ByVal segundos As Double)
+        Dim amostras As Integer = CInt(8000 * segundos)
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(caminho))
+        Using escrita As New IO.BinaryWriter(IO.File.Create(caminho))
+            escrita.Write(Text.Encoding.ASCII.GetBytes("RIFF")) : escrita.Write(36 + amostras) : escrita.Write(Text.Encoding.ASCII.GetBytes("WAVE"))
+            escrita.Write(Text.Encoding.ASCII.GetBytes("fmt ")) : escrita.Write(16) : escrita.Write(CShort(1)) : escrita.Write(CShort(1))
+            escrita.Write(8000) : escrita.Write(8000) : escrita.Write(CShort(1)) : escrita.Write(CShort(8))
+            escrita.Write(Text.Encoding.ASCII.GetBytes("data")) : escrita.Write(amostras)
+            For i As Integer = 0 To amostras - 1
+                escrita.Write(CByte(128 + 100 * Math.Sin(2 * Math.PI * 440 * i / 8000)))
+            Next
+        End Using
+    End Sub
 
     Public Function Descendentes(ByVal pai As Control) As IEnumerable(Of Control)
         Dim todos As New List(Of Control)

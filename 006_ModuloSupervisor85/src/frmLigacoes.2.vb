@@ -468,6 +468,8 @@ Partial Public Class frmLigacoes
             sql += "(hora like '%" & fnTextoSql(txtPesquisa.Text) & "%') or "
             sql += "(observacao like '%" & fnTextoSql(txtPesquisa.Text) & "%')"
             sql += ")"
+            ' The logged-in user's blocked numbers, extensions and channels drop out of the list.
+            sql += New clsBloqueio().compoeBloqueio() & " "
             ' hora is ordered piece by piece as text, at positions 1-2, 4-5 and 7-8, so it assumes
             ' HH:mm:ss with two-digit fields.
             sql += "ORDER BY data_lig DESC, mid(hora,1,2) DESC,mid(hora,4,2) DESC,mid(hora,7,2) DESC;"
@@ -618,6 +620,7 @@ Partial Public Class frmLigacoes
             ' The two closing parentheses match the one opened after the date range and the one
             ' opened by the ramal or telefone filter at the top of this chain.
             sql += ")) "
+            sql += New clsBloqueio().compoeBloqueio()
             sql += " ORDER BY data_lig DESC, SUBSTRING(hora,1,2) DESC,SUBSTRING(hora,4,2) DESC,SUBSTRING(hora,7,2) DESC;"
 
             Debug.Print(sql)

@@ -245,7 +245,9 @@ Partial Public Class frmLigacoes
                     ' ts.Hours leaves out whole days, so 90000 seconds shows as 01:00:00.
                     Dim ts = New TimeSpan(0, 0, txt)
                     txt = String.Concat(ts.Hours.ToString("00"), ":", ts.Minutes.ToString("00"), ":", ts.Seconds.ToString("00"))
-                    DataGridView1.Rows(e.RowIndex).Cells.Item("duracao").Value = txt
+                    ' Written only when it changes: on Mono a new value repaints the cell and formats it
+                    ' again, which would repeat for ever.
+                    If Not Equals(DataGridView1.Rows(e.RowIndex).Cells.Item("duracao").Value, txt) Then DataGridView1.Rows(e.RowIndex).Cells.Item("duracao").Value = txt
 
                 End If
             Catch
@@ -283,7 +285,8 @@ Partial Public Class frmLigacoes
                         Try
                             ' canalStatus is indexed by the channel number. A non-numeric or
                             ' out-of-range channel leaves NomeAtendente as it was.
-                            DataGridView1.Rows.Item(e.RowIndex).Cells.Item("NomeAtendente").Value = canalStatus(CInt(DataGridView1.Rows.Item(e.RowIndex).Cells.Item("Canal").Value)).nome.ToString
+                            Dim nome As String = canalStatus(CInt(DataGridView1.Rows.Item(e.RowIndex).Cells.Item("Canal").Value)).nome.ToString
+                            If Not Equals(DataGridView1.Rows.Item(e.RowIndex).Cells.Item("NomeAtendente").Value, nome) Then DataGridView1.Rows.Item(e.RowIndex).Cells.Item("NomeAtendente").Value = nome
                         Catch
 
                         End Try

@@ -390,7 +390,10 @@ Namespace Global.System.Data.OleDb
         End Function
     End Class
 
-    ''' <summary>Access mid(text, start[, length]), start counted from 1.</summary>
+    ''' <summary>
+    ''' Access mid(text, start[, length]), start counted from 1. A result of digits only is a
+    ''' number, so that it compares with numbers as Access compares them (mid(x,1,1) = 0).
+    ''' </summary>
     <Mono.Data.Sqlite.SqliteFunctionAttribute(Name:="mid", Arguments:=-1, FuncType:=Mono.Data.Sqlite.FunctionType.Scalar)>
     Friend Class FuncaoMid
         Inherits Mono.Data.Sqlite.SqliteFunction
@@ -400,8 +403,10 @@ Namespace Global.System.Data.OleDb
             Dim texto As String = Convert.ToString(args(0))
             Dim inicio As Integer = Math.Max(CInt(args(1)) - 1, 0)
             If inicio >= texto.Length Then Return ""
-            If args.Length < 3 Then Return texto.Substring(inicio)
-            Return texto.Substring(inicio, Math.Min(CInt(args(2)), texto.Length - inicio))
+            Dim parte As String = If(args.Length < 3, texto.Substring(inicio), texto.Substring(inicio, Math.Min(CInt(args(2)), texto.Length - inicio)))
+            Dim numero As Long
+            If parte.Length < 19 AndAlso parte.All(Function(c) Char.IsDigit(c)) AndAlso Long.TryParse(parte, numero) Then Return numero
+            Return parte
         End Function
     End Class
 

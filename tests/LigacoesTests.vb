@@ -1,0 +1,168 @@
+Imports Xunit
+Imports ModuloSupervisor85
+
+''' <summary>
+''' The calls list (frmLigacoes) through its own handlers, on a data file made from the schema and
+''' recordings in its folder, as the recorder keeps them (yyyy_MM_dd day folders).
+''' </summary>
+Public Class LigacoesTests
+    Implements IDisposable
+
+    Private ReadOnly banco As New BancoDeTeste()
+    Private ReadOnly dia As String = Now.ToString("yyyy_MM_dd")
+    Private ReadOnly lista As frmLigacoes
+
+    Public Sub New()
+        banco.Executa("insert into usuarios (usuario, excluir_ligacoes, baixar_ligacoes) values ('admin', True, True), ('ana', False, False)")
+        modDefinicoes.usuarioLogado = "admin"
+        Preferencias = New xconfig()
+        totalCanais = 4
+        lista = Global.ModuloSupervisor85.My.MyProject.Forms.frmLigacoes
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        banco.Dispose()
+    End Sub
+
+    Private Function Gravacao(ByVal nome As String, Optional ByVal segundos As Double = 1) As String
+        Dim caminho As String = IO.Path.Combine(banco.Pasta, dia, nome)
+        CriaWav(caminho, segundos)
+        Return caminho
+    End Function
+
+    ''' <summary>Runs the list's search and returns the calls it shows.</summary>
+    Private Function Pesquisa() As List(Of DataGridViewRow)
+        Chama(lista, "cmdPesquisar_Click", Nothing, EventArgs.Empty)
+        Return lista.DataGridView1.Rows.Cast(Of DataGridViewRow).ToList()
+    End Function
+
+    Private Sub Insere(ByVal canal As Integer, ByVal tipo As String, ByVal telefone As String, ByVal ramal As String, Optional ByVal importante As Boolean = False, Optional ByVal ouvida As Boolean = False, Optional ByVal arquivo As String = "x.wav", Optional ByVal diasAtras As Integer = 0)
+        banco.Executa(String.Format("insert into ligacoes (pa_atendimento, tipo, telefone, ramal, importante, ouvida, arquivo, data_lig, hora, duracao) values ({0}, '{1}', '{2}', '{3}', {4}, {5}, '{6}', '{7:yyyy-MM-dd} 00:00:00', '10:00:00', 5)",
+            canal, tipo, telefone, ramal, If(importante, 1, 0), If(ouvida, 1, 0), arquivo, Now.AddDays(-diasAtras)))
+    End Sub
+
+    <Fact>
+    Public Sub Importar_GravacoesDaPastaViramLigacoesDaLista()
+        Gravacao("000120261215093000TXE201B1133224455.wav", 2)
+        Gravacao("000220261215101500RXEN2NB1144556677D61.wav")
+        Gravacao("003_20261215_113000_RO_B11987654321_D3725_S.wav")
+        IO.File.WriteAllText(IO.Path.Combine(banco.Pasta, dia, "leia-me.txt"), "")
+        lista.Show()
+        Assert.Empty(Pesquisa())
+
+        Assert.Equal(3, lista.fnImportaDiretorio(banco.Pasta))
+        Assert.Equal(0, lista.fnImportaDiretorio(banco.Pasta))
+        Assert.Equal(3, Pesquisa().Count)
+        Assert.Equal({dia & "\000120261215093000TXE201B1133224455.wav", "originada", "1133224455", "201", "2"},
+                     banco.Consulta("select arquivo || '|' || tipo || '|' || telefone || '|' || ramal || '|' || duracao from ligacoes where pa_atendimento = 1").Single().ToString().Split("|"c))
+        Assert.Equal("recebida|1144556677|020|61", banco.Consulta("select tipo || '|' || telefone || '|' || ramal || '|' || duracao from ligacoes where pa_atendimento = 2").Single())
+        Assert.Equal("recebida|11987654321|3725|2026-12-15", banco.Consulta("select tipo || '|' || telefone || '|' || duracao || '|' || substr(data_lig, 1, 10) from ligacoes where pa_atendimento = 3").Single())
+    End Sub
+
+    <Fact>
+    Public Sub Pesquisa_CadaFiltroRestringeALista()
+        Insere(1, "originada", "01133224455", "201", importante:=True)
+        Insere(2, "recebida", "33224455", "202", ouvida:=True)
+        Insere(2, "nao_atendida", "205", "203")
+        Insere(3, "recebida", "987654321", "204", diasAtras:=40)
+        lista.Show()
+        Assert.Equal(3, Pesquisa().Count)
+
+        lista.rdOriginadas.Checked = True
+        Assert.Equal({"01133224455"}, Pesquisa().Select(Function(r) r.Cells("Telefone").Value.ToString()))
+        lista.rdTodas.Checked = True
+
+        lista.ddlCanais.Text = "2"
+        Assert.Equal(2, Pesquisa().Count)
+        lista.ddlCanais.Text = "Todos"
+
+        lista.chkApenasImportantes.Checked = True
+        Assert.Single(Pesquisa())
+        lista.chkApenasImportantes.Checked = False
+        lista.chkNaoOuvidas.Checked = True
+        Assert.Equal(2, Pesquisa().Count)
+        lista.chkNaoOuvidas.Checked = False
+
+        lista.rdTelefone.Checked = True
+        lista.txtPesquisa.Text = "3322"
+        Assert.Equal(2, Pesquisa().Count)
+        lista.rdRamal.Checked = True
+        lista.txtPesquisa.Text = "203"
+        Assert.Single(Pesquisa())
+        lista.txtPesquisa.Text = ""
+
+        lista.chkFiltrarDDD.Checked = True
+        Assert.Equal({"01133224455"}, Pesquisa().Select(Function(r) r.Cells("Telefone").Value.ToString()))
+        lista.chkFiltrarDDD.Checked = False
+        lista.chkFiltraLocal.Checked = True
+        Assert.Equal({"33224455"}, Pesquisa().Select(Function(r) r.Cells("Telefone").Value.ToString()))
+        lista.chkFiltraLocal.Checked = False
+        lista.chkFiltrarInternoCaptura.Checked = True
+        Assert.Equal({"205"}, Pesquisa().Select(Function(r) r.Cells("Telefone").Value.ToString()))
+        lista.chkFiltrarInternoCaptura.Checked = False
+
+        lista.dtInicio.Value = Now.AddDays(-60)
+        Assert.Equal(4, Pesquisa().Count)
+        ListaDeTelefoneBloqueio.Add("33224455")
+        ListaDeRamalBloqueio.Add("201")
+        Try
+            Assert.Equal({"205", "987654321"}, Pesquisa().Select(Function(r) r.Cells("Telefone").Value.ToString()).OrderBy(Function(t) t))
+        Finally
+            ListaDeTelefoneBloqueio.Clear()
+            ListaDeRamalBloqueio.Clear()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Pesquisa_DoCanalPedidoPeloPainel()
+        Insere(1, "recebida", "1133", "201")
+        Insere(4, "recebida", "1144", "204")
+        CanalPesquisaEvento = 4
+        Try
+            lista.Show()
+            Assert.Equal({"1144"}, lista.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Telefone").Value.ToString()))
+        Finally
+            CanalPesquisaEvento = 0
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Tocar_TocaMarcaComoOuvidaEAvancaEVolta()
+        Gravacao("000120261215093000TXE201B1133224455.wav", 0.5)
+        Gravacao("000220261215101500TXE202B1144556677.wav", 0.5)
+        Gravacao("000320261215111500TXE203B1155667788.wav", 0.5)
+        lista.Show()
+        lista.fnImportaDiretorio(banco.Pasta)
+        Pesquisa()
+        lista.DataGridView1.CurrentCell = lista.DataGridView1(2, 1)
+        Chama(lista, "BtnPlay_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("PLAY", lista.lbPlStatus.Text)
+        Dim id As Object = lista.DataGridView1.CurrentRow.Cells("Código").Value
+        Assert.True(CBool(banco.Consulta("select ouvida from ligacoes where id = " & id).Single()))
+        Assert.Equal(1, banco.Consulta("select id from ligacoes where ouvida").Count)
+        Assert.Equal(5, lista.AxNCTWavRecord1.BlocksCount)
+        Assert.True(Espera(Function() lista.BtnPlay.Visible, 5))
+        Assert.Equal(100, lista.SliderPlay.Value)
+
+        Chama(lista, "cmdPrevPlay_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(0, lista.DataGridView1.CurrentRow.Index)
+        Chama(lista, "cmdNextPlay_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(1, lista.DataGridView1.CurrentRow.Index)
+        Assert.Equal(2, banco.Consulta("select id from ligacoes where ouvida").Count)
+
+        Preferencias.TocarContinuadamente = True
+        Assert.True(Espera(Function() lista.DataGridView1.CurrentRow.Index = 2 AndAlso lista.BtnPlay.Visible, 5))
+        Assert.Equal(3, banco.Consulta("select id from ligacoes where ouvida").Count)
+    End Sub
+
+    <Fact>
+    Public Sub Tocar_ArquivoAusenteDeixaALinhaVermelhaComAMensagem()
+        Insere(1, "recebida", "1133", "201", arquivo:=dia & "\sumiu.wav")
+        lista.Show()
+        Pesquisa()
+        lista.DataGridView1.CurrentCell = lista.DataGridView1(2, 0)
+        Dim dialogos As List(Of String) = RespondeDialogos(Sub() Chama(lista, "BtnPlay_Click", Nothing, EventArgs.Empty))
+        Assert.Contains(dialogos, Function(d) d.Contains("não existe no disco"))
+        Assert.Equal(Color.Red, lista.DataGridView1.Rows(0).DefaultCellStyle.ForeColor)
+    End Sub
+End Class
