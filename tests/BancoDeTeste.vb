@@ -15,6 +15,8 @@ Public Class BancoDeTeste
     Public Sub New()
         Pasta = IO.Path.Combine(IO.Path.GetTempPath(), "sup" & Guid.NewGuid().ToString("N").Substring(0, 8))
         IO.Directory.CreateDirectory(Pasta)
+        ' Mono's file dialogs open on the desktop folder and stop on a warning when it is missing.
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
         Arquivo = IO.Path.Combine(Pasta, "gravador.mdb")
         Dim esquema As String = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "schema.sql"))
         Executa(esquema)

@@ -166,3 +166,136 @@ Public Class LigacoesTests
         Assert.Equal(Color.Red, lista.DataGridView1.Rows(0).DefaultCellStyle.ForeColor)
     End Sub
 End Class
+
+Public Class LigacoesMenuTests
+    Implements IDisposable
+
+    Private ReadOnly banco As New BancoDeTeste()
+    Private ReadOnly lista As frmLigacoes
+
+    Public Sub New()
+        banco.Executa("insert into usuarios (usuario, excluir_ligacoes, baixar_ligacoes) values ('admin', True, True), ('ana', False, False)")
+        modDefinicoes.usuarioLogado = "admin"
+        Preferencias = New xconfig()
+        totalCanais = 4
+        Dim dia As String = Now.ToString("yyyy_MM_dd")
+        CriaWav(IO.Path.Combine(banco.Pasta, dia, "000120261215093000TXE201B1133224455.wav"), 2)
+        CriaWav(IO.Path.Combine(banco.Pasta, dia, "000220261215101500RXE202B1144556677.wav"), 1)
+        ' The programs the list starts are looked for in the program's folder, the test host's here.
+        For Each programa As String In programas
+            IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, programa), IO.Path.Combine(Application.StartupPath, programa), True)
+        Next
+        lista = Global.ModuloSupervisor85.My.MyProject.Forms.frmLigacoes
+        lista.Show()
+        lista.fnImportaDiretorio(banco.Pasta)
+        Chama(lista, "cmdPesquisar_Click", Nothing, EventArgs.Empty)
+        lista.DataGridView1.CurrentCell = lista.DataGridView1(2, 0)
+    End Sub
+
+    Private ReadOnly programas() As String = {"acmi.exe", "lame.exe", "wmplayer.exe"}
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        banco.Dispose()
+        For Each arquivo As String In programas.Concat({"acmi.log", "wmplayer.log", "RecordCD.list"})
+            IO.File.Delete(IO.Path.Combine(Application.StartupPath, arquivo))
+        Next
+    End Sub
+
+    Private ReadOnly Property Codigo As Object
+        Get
+            Return lista.DataGridView1.CurrentRow.Cells("Código").Value
+        End Get
+    End Property
+
+    <Fact>
+    Public Sub Menu_ImportanteEObservacaoFicamNoBanco()
+        Chama(lista, "MarcarComoImportanteToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+        Assert.True(CBool(banco.Consulta("select importante from ligacoes where id = " & Codigo).Single()))
+        Chama(lista, "MarcarComoImportanteToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+        Assert.False(CBool(banco.Consulta("select importante from ligacoes where id = " & Codigo).Single()))
+        RespondeDialogos(Sub() Chama(lista, "AlterarObservaçãoToolStripMenuItem_Click", Nothing, EventArgs.Empty), "cliente pediu retorno")
+        Assert.Equal("cliente pediu retorno", banco.Consulta("select observacao from ligacoes where id = " & Codigo).Single())
+    End Sub
+
+    <Fact>
+    Public Sub Exportar_CsvComTodasAsLinhas()
+        Dim csv As String = IO.Path.Combine(banco.Pasta, "ligacoes.csv")
+        RespondeDialogos(Sub() Chama(lista, "ArquivoCsvToolStripMenuItem_Click", Nothing, EventArgs.Empty), csv)
+        Dim linhas() As String = IO.File.ReadAllLines(csv)
+        Assert.Equal(2, linhas.Length)
+        Assert.Contains("1144556677", linhas(0))
+        Assert.Contains("1133224455", linhas(1))
+    End Sub
+
+    <Fact>
+    Public Sub Excluir_ApagaArquivoELinhaComAuditoriaESemPermissaoRecusa()
+        Dim arquivo As String = IO.Path.Combine(banco.Pasta, CStr(lista.DataGridView1.CurrentRow.Cells("Arquivo").Value).Replace("\", "/"))
+        Dim id As Object = Codigo
+        modDefinicoes.usuarioLogado = "ana"
+        Dim recusa As List(Of String) = RespondeDialogos(Sub() Chama(lista, "ExcluirToolStripMenuItem_Click", Nothing, EventArgs.Empty))
+        Assert.Contains(recusa, Function(d) d.Contains("Não há permissão de excluir"))
+        Assert.True(IO.File.Exists(arquivo))
+
+        modDefinicoes.usuarioLogado = "admin"
+        RespondeDialogos(Sub() Chama(lista, "ExcluirToolStripMenuItem_Click", Nothing, EventArgs.Empty))
+        Assert.False(IO.File.Exists(arquivo))
+        Assert.Empty(banco.Consulta("select id from ligacoes where id = " & id))
+        Assert.Contains("Excluiu", CStr(banco.Consulta("select audOperacao from tbAuditoria").Single()))
+    End Sub
+
+    <Fact>
+    Public Sub SalvarComo_ConverteParaMp3SemDeixarACopiaWavESemPermissaoRecusa()
+        Dim destino As String = IO.Path.Combine(banco.Pasta, "copia.mp3")
+        modDefinicoes.usuarioLogado = "ana"
+        Dim recusa As List(Of String) = RespondeDialogos(Sub() Chama(lista, "SalvarComoToolStripMenuItem_Click", Nothing, EventArgs.Empty), destino)
+        Assert.Contains(recusa, Function(d) d.Contains("Sem permissão"))
+        Assert.False(IO.File.Exists(destino))
+
+        modDefinicoes.usuarioLogado = "admin"
+        RespondeDialogos(Sub() Chama(lista, "SalvarComoToolStripMenuItem_Click", Nothing, EventArgs.Empty), destino)
+        Assert.True(IO.File.Exists(destino))
+        Assert.False(IO.File.Exists(IO.Path.ChangeExtension(destino, ".wav")))
+        Assert.InRange(WMPLib.MediaLength.Seconds(destino), 0.5, 2.0)
+    End Sub
+
+    <Fact>
+    Public Sub ExportarPdf_GeraODocumentoComAsLinhas()
+        Dim pdf As String = IO.Path.Combine(banco.Pasta, "ligacoes.pdf")
+        Try
+            RespondeDialogos(Sub() Chama(lista, "ArquivoPdfToolStripMenuItem_Click", Nothing, EventArgs.Empty), pdf)
+        Catch ex As Reflection.TargetInvocationException
+            ' The export ends by opening the file manager (explorer), which is not here.
+        End Try
+        Assert.True(IO.File.Exists(pdf))
+        Assert.StartsWith("%PDF", IO.File.ReadAllText(pdf).Substring(0, 4))
+        Assert.True(New IO.FileInfo(pdf).Length > 1000)
+    End Sub
+
+    <Fact>
+    Public Sub GravarCd_EntregaAListaDeArquivosAoGravador()
+        lista.DataGridView1.SelectAll()
+        RespondeDialogos(Sub() Chama(lista, "GravarEmCDOuDVDToolStripMenuItem_Click", Nothing, EventArgs.Empty))
+        Dim registro As String = IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "acmi.log"))
+        Assert.Contains("ok      " & banco.Pasta & "/" & Now.ToString("yyyy_MM_dd") & "/000120261215093000TXE201B1133224455.wav", registro)
+        Assert.Contains("000220261215101500RXE202B1144556677.wav", registro)
+    End Sub
+
+    <Fact>
+    Public Sub VerContato_AbreOsContatosComONumeroDaLigacao()
+        banco.Executa("insert into contatos (nome, fone1) values ('Maria', '1144556677')")
+        RespondeDialogos(Sub() Chama(lista, "VerContatoToolStripMenuItem_Click", Nothing, EventArgs.Empty))
+        Dim contatos As frmContatos = Global.ModuloSupervisor85.My.MyProject.Forms.frmContatos
+        Assert.True(contatos.Visible)
+        Assert.Equal("1144556677", contatos.txtPesquisar.Text)
+        Assert.Equal("Maria", contatos.DataGridView1.Rows(0).Cells("Nome").Value)
+    End Sub
+
+    <Fact>
+    Public Sub Imprimir_ListaAsLigacoesDaJanela()
+        Dim impressao As New Impressao()
+        impressao.Show(lista)
+        Dim linhas As List(Of String) = impressao.fnLinhasDaLista()
+        Assert.Equal(3, linhas.Count)
+        Assert.Contains("1144556677", linhas(1))
+    End Sub
+End Class

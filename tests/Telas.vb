@@ -13,11 +13,18 @@ Public Module Telas
     Public Function RespondeDialogos(ByVal acao As Action, Optional ByVal resposta As String = Nothing) As List(Of String)
         Dim vistos As New List(Of String)
         Dim antes As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
+        Dim tentativas As New Dictionary(Of Form, Integer)
         Using relogio As New Timer With {.Interval = 150}
             AddHandler relogio.Tick,
                 Sub()
-                    For Each dialogo As Form In Application.OpenForms.Cast(Of Form).ToList()
-                        If antes.Contains(dialogo) OrElse Not dialogo.Modal Then Continue For
+                    ' The dialog on top: the last modal window opened during the call.
+                    Dim dialogo As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) Not antes.Contains(f) AndAlso f.Modal AndAlso f.IsHandleCreated AndAlso f.Visible)
+                    If dialogo Is Nothing Then Return
+                    Dim vezes As Integer = 0
+                    tentativas.TryGetValue(dialogo, vezes)
+                    If vezes >= 5 Then Return
+                    tentativas(dialogo) = vezes + 1
+                    If vezes = 0 Then
                         Dim campo As FieldInfo = dialogo.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                         vistos.Add(dialogo.Text & "|" & If(campo Is Nothing, "", CStr(campo.GetValue(dialogo))))
                         If resposta IsNot Nothing Then
@@ -28,12 +35,17 @@ Public Module Telas
                                 lista.Text = resposta
                             Next
                         End If
-                        If dialogo.AcceptButton IsNot Nothing Then
-                            dialogo.AcceptButton.PerformClick()
-                        Else
-                            dialogo.DialogResult = DialogResult.OK
-                        End If
-                    Next
+                    End If
+                    ' Accepted after this tick returns, so a dialog that the accept opens is
+                    ' answered by a later tick.
+                    dialogo.BeginInvoke(New Action(
+                        Sub()
+                            If dialogo.AcceptButton IsNot Nothing Then
+                                dialogo.AcceptButton.PerformClick()
+                            Else
+                                dialogo.DialogResult = DialogResult.OK
+                            End If
+                        End Sub))
                 End Sub
             relogio.Start()
             acao()
