@@ -26,7 +26,7 @@ Public Module Telas
                     tentativas(dialogo) = vezes + 1
                     If vezes = 0 Then
                         Dim campo As FieldInfo = dialogo.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-                        vistos.Add(dialogo.Text & "|" & If(campo Is Nothing, "", CStr(campo.GetValue(dialogo))))
+                        vistos.Add(dialogo.Text & "|" & If(campo Is Nothing, "", CStr(campo.GetValue(dialogo))) & "|" & String.Join("|", Descendentes(dialogo).OfType(Of TextBox)().Select(Function(c) c.Text)))
                         If resposta IsNot Nothing Then
                             For Each caixa As TextBox In Descendentes(dialogo).OfType(Of TextBox)()
                                 caixa.Text = resposta

@@ -144,7 +144,7 @@ Public Class frmContatos
         Next
     End Sub
     Public Sub fnDesativaBotoes()
-        For Each ctl As Control In Me.Controls
+        For Each ctl As Control In Panel1.Controls
             If ctl.GetType.ToString = "System.Windows.Forms.Button" Then
                 ctl.Enabled = False
             End If
@@ -169,6 +169,8 @@ Public Class frmContatos
             fnDesativaBotoes()
             cmdGravar.Enabled = True
             cmdNovo.Enabled = True
+            cmdExcluir.Enabled = True
+            cmdImprimir.Enabled = True
             ' The bindings are removed after the values are pulled, so typing in the boxes never
             ' changes the DataTable directly.
             Call fnRemoveDataBinding()
