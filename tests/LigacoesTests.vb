@@ -298,4 +298,39 @@ Public Class LigacoesMenuTests
         Assert.Equal(3, linhas.Count)
         Assert.Contains("1144556677", linhas(1))
     End Sub
+
+    <Fact>
+    Public Sub Propriedades_MostraOArquivoECorrigeADuracaoGuardada()
+        Dim id As Object = Codigo
+        banco.Executa("update ligacoes set duracao = 99 where id = " & id)
+        Chama(lista, "cmdPesquisar_Click", Nothing, EventArgs.Empty)
+        lista.DataGridView1.CurrentCell = lista.DataGridView1(2, 0)
+        Dim dialogos As List(Of String) = RespondeDialogos(Sub() Chama(lista, "PropriedadesToolStripMenuItem_Click", Nothing, EventArgs.Empty))
+        Assert.Contains(dialogos, Function(d) d.Contains("Duração do arquivo: " & vbTab & "00:00:01"))
+        Assert.Equal(1L, CLng(banco.Consulta("select duracao from ligacoes where id = " & id).Single()))
+    End Sub
+
+    <Fact>
+    Public Sub RecalcularDuracoes_GravaADuracaoDeCadaArquivo()
+        banco.Executa("update ligacoes set duracao = 0")
+        Chama(lista, "cmdPesquisar_Click", Nothing, EventArgs.Empty)
+        RespondeDialogos(Sub()
+                             Chama(lista, "RecalcularDuraçõesToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+                             Espera(Function() Not lista.BkwAtualizaDuracao.IsBusy, 10)
+                         End Sub)
+        Assert.Equal({1L, 2L}, banco.Consulta("select duracao from ligacoes order by duracao").Select(Function(d) CLng(d)))
+    End Sub
+
+    <Fact>
+    Public Sub ResumoDiario_UmaLinhaPorDiaEOTotalEmPdf()
+        lista.dtInicio.Value = Now.AddDays(-1)
+        lista.chkMedia.Checked = True
+        Chama(lista, "cmdPesquisar_Click", Nothing, EventArgs.Empty)
+        Dim linhas As List(Of String) = lista.DataGridView2.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.Value)))).ToList()
+        Assert.Equal({Now.AddDays(-1).ToString("dd/MM/yyyy") & "|0|00:00:00|00:00:00", Now.ToString("dd/MM/yyyy") & "|2|00:00:03|00:00:01", "|||", "Total|2|00:00:03|00:00:01"}, linhas)
+
+        Dim pdf As String = IO.Path.Combine(banco.Pasta, "resumo.pdf")
+        RespondeDialogos(Sub() Chama(lista, "MenuContextoMediaArquivoPdf_Click", Nothing, EventArgs.Empty), pdf)
+        Assert.StartsWith("%PDF", IO.File.ReadAllText(pdf).Substring(0, 4))
+    End Sub
 End Class
