@@ -333,4 +333,49 @@ Public Class LigacoesMenuTests
         RespondeDialogos(Sub() Chama(lista, "MenuContextoMediaArquivoPdf_Click", Nothing, EventArgs.Empty), pdf)
         Assert.StartsWith("%PDF", IO.File.ReadAllText(pdf).Substring(0, 4))
     End Sub
+
+    <Fact>
+    Public Sub Tocar_PausaContinuaParaBarraVolumeEMudo()
+        Chama(lista, "BtnPlay_Click", Nothing, EventArgs.Empty)
+        Assert.True(Espera(Function() lista.SliderPlay.Value > 0, 3))
+        Chama(lista, "cmdPause_Click", Nothing, EventArgs.Empty)
+        Dim pausado As Integer = lista.SliderPlay.Value
+        Espera(Function() False, 0.4)
+        Assert.Equal(pausado, lista.SliderPlay.Value)
+        Chama(lista, "BtnPlay_Click", Nothing, EventArgs.Empty)
+        Assert.True(Espera(Function() lista.SliderPlay.Value > pausado, 3))
+
+        lista.SliderPlay.Value = 10
+        Chama(lista, "SliderPlay_MouseUp", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Assert.True(Espera(Function() lista.SliderPlay.Value >= 10 AndAlso lista.SliderPlay.Value < 60, 1))
+
+        Chama(lista, "BtnStopPlay_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("STOP", lista.lbPlStatus.Text)
+        Assert.Equal(0, lista.SliderPlay.Value)
+        Espera(Function() False, 0.4)
+        Assert.Equal(0, lista.SliderPlay.Value)
+
+        lista.SliderVolume.Value = 40
+        Assert.Equal(40 * 655, VolumeAtualAPI)
+        Chama(lista, "cmdMudo_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(655, VolumeAtualAPI)
+        Chama(lista, "cmdMudoX_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(40 * 655, VolumeAtualAPI)
+    End Sub
+
+    <Fact>
+    Public Sub Tocar_CopiaAntesDeTocarEPlayerDoWindows()
+        Preferencias.CopiarAntesDeTocar = True
+        Chama(lista, "BtnPlay_Click", Nothing, EventArgs.Empty)
+        Assert.True(IO.File.Exists(IO.Path.Combine(Application.StartupPath, "audio.wav")))
+        Assert.Equal(New IO.FileInfo(IO.Path.Combine(banco.Pasta, CStr(lista.DataGridView1.CurrentRow.Cells("Arquivo").Value).Replace("\", "/"))).Length, New IO.FileInfo(IO.Path.Combine(Application.StartupPath, "audio.wav")).Length)
+        IO.File.Delete(IO.Path.Combine(Application.StartupPath, "audio.wav"))
+
+        Preferencias.UsarPlayerDoWindows = True
+        ' The player is started by name from the current folder, the program's folder as started.
+        Environment.CurrentDirectory = Application.StartupPath
+        Chama(lista, "BtnPlay_Click", Nothing, EventArgs.Empty)
+        Assert.True(Espera(Function() IO.File.Exists(IO.Path.Combine(Application.StartupPath, "wmplayer.log")), 5))
+        Assert.Contains("000220261215101500RXE202B1144556677.wav (encontrado)", IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "wmplayer.log")))
+    End Sub
 End Class
