@@ -24,6 +24,9 @@ Public Class BancoDeTeste
         ' The program's own form of the path, with \ before the file name.
         ModuloSupervisor85.modDefinicoes.ArquivoDeDados = Pasta & "\gravador.mdb"
         ModuloSupervisor85.modDefinicoes.usuarioLogado = ""
+        ModuloSupervisor85.modDefinicoes.ListaDeTelefoneBloqueio.Clear()
+        ModuloSupervisor85.modDefinicoes.ListaDeRamalBloqueio.Clear()
+        ModuloSupervisor85.modDefinicoes.ListaDeCanaisBloqueio.Clear()
     End Sub
 
     ''' <summary>Runs SQL on the file directly, outside the program.</summary>

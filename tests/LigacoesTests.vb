@@ -373,8 +373,13 @@ Public Class LigacoesMenuTests
 
         Preferencias.UsarPlayerDoWindows = True
         ' The player is started by name from the current folder, the program's folder as started.
+        Dim pasta As String = Environment.CurrentDirectory
         Environment.CurrentDirectory = Application.StartupPath
-        Chama(lista, "BtnPlay_Click", Nothing, EventArgs.Empty)
+        Try
+            Chama(lista, "BtnPlay_Click", Nothing, EventArgs.Empty)
+        Finally
+            Environment.CurrentDirectory = pasta
+        End Try
         Assert.True(Espera(Function() IO.File.Exists(IO.Path.Combine(Application.StartupPath, "wmplayer.log")), 5))
         Assert.Contains("000220261215101500RXE202B1144556677.wav (encontrado)", IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "wmplayer.log")))
     End Sub
