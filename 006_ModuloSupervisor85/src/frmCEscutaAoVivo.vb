@@ -108,7 +108,7 @@ Friend Class frmCEscutaAoVivo
 
 
         'creates a new instance of the Player object
-        AudioPlayer = New ValraVex.AudioPlayer3Class
+        AudioPlayer = CreateObject("ValraVex.AudioPlayer3")
 
         'creates a new instance of the File object
         AudioFile = New NCTAudioFile3Lib.AudioFile3Class

@@ -13,6 +13,8 @@ Public Class frmPrincipal
     Public receiveThread As Thread
     Private receptor As Net.Sockets.UdpClient
     Private portaRecepcao As Integer
+    ''' <summary>The address the recording server's status lines come from (live listening connects there).</summary>
+    Private remetenteDosEstados As String = ""
     Private idSupervisor As String = ""
     Private ReadOnly canaisNaTela As New Dictionary(Of Integer, Canal.clsCanal)
     Private ReadOnly tiposDosCanais As New Dictionary(Of Integer, Long)
@@ -217,6 +219,9 @@ Public Class frmPrincipal
 
     Private Sub Canal_IniciaEscutaAoVivo(ByVal canalOrigem As String, ByVal indice As Long)
         CanalEscutaAtual = CInt(indice)
+        IP_Remetente_AoVivo = remetenteDosEstados
+        If Application.OpenForms("frmCEscutaAoVivo") IsNot Nothing Then frmCEscutaAoVivo.Close()
+        frmCEscutaAoVivo.Show()
     End Sub
 
     ''' <summary>
@@ -318,6 +323,7 @@ Public Class frmPrincipal
         While receptor IsNot Nothing
             Try
                 Dim dados() As Byte = receptor.Receive(remetente)
+                remetenteDosEstados = remetente.Address.ToString()
                 Dim canal As Integer = fnProcessaEstado(System.Text.Encoding.UTF8.GetString(dados))
                 If canal > 0 AndAlso IsHandleCreated Then BeginInvoke(New Action(Of Integer)(AddressOf fnAtualizaCanal), canal)
             Catch

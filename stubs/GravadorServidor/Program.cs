@@ -3,7 +3,12 @@
 // machine (loopback) at its registered port, the state of a few channels as UDP status lines:
 //     canal;estado;bina;ramal;nome;arquivo;tipo        (estado: livre, ocupado, desconectado)
 // Each channel takes a call for 6 s in every 10 s, offset by its number, from a number of its own.
-// Usage: mono GravadorServidor.exe <data file> [channels]
+// Live listening: it accepts TCP connections on port 2004 (loopback); on "REQ;n" it sends the
+// samples of channel n+1's WAV file (8-bit, 8 kHz, mono, converted from the file's own format) as
+// UDP datagrams of a 2-byte sequence number and 160 samples, every 20 ms, to the requester's
+// port 2005, until "KILL;" or the end of the file. The WAV is <audio>/canal<n+1>.wav when <audio>
+// is a folder holding it, else the <audio> file itself.
+// Usage: mono GravadorServidor.exe <data file> [channels] [audio: WAV file or folder]
 namespace GravadorServidor
 {
     using System;
@@ -23,6 +28,11 @@ namespace GravadorServidor
             }
             string arquivo = args[0].Replace('\\', '/');
             int canais = args.Length > 1 ? int.Parse(args[1]) : 4;
+            if (args.Length > 2)
+            {
+                AoVivo.Audio = args[2];
+                new Thread(AoVivo.Escuta) { IsBackground = true }.Start();
+            }
             using (var udp = new UdpClient())
             {
                 for (long segundo = 0; ; segundo++)

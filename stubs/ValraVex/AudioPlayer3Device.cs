@@ -2,7 +2,7 @@
 // assembly and created by CreateObject("ValraVex.AudioPlayer3"). There is no sound: each array
 // sent is timed at the rate Start set, on a 20 ms clock of the UI thread, which raises
 // EndArrayPlay as an array nears its end (so the next can be queued), EndPlay when the queue runs
-// dry, and Timer with the level of the samples just played (dB below full scale, per channel).
+// dry within a tick (an underrun), and Timer with the level of the samples just played (dB below full scale, per channel).
 // Register accepts no key: it reports that the player is not registered and changes nothing.
 namespace ValraVex
 {
@@ -162,6 +162,13 @@ namespace ValraVex
             Array niveis = Niveis(ultimoTrecho);
             if (Timer != null) Timer(amostras, ref niveis);
 
+            if (secou)
+            {
+                // The queue ran dry within this tick: the output underran, and playback ends.
+                Stop();
+                if (EndPlay != null) EndPlay();
+                return;
+            }
             foreach (byte[] terminado in terminados)
             {
                 if (avisados.Remove(terminado)) continue;
@@ -175,11 +182,6 @@ namespace ValraVex
                     avisados.Add(ultimo);
                     if (EndArrayPlay != null) EndArrayPlay();
                 }
-            }
-            if (secou && fila.Count == 0 && iniciado)
-            {
-                Stop();
-                if (EndPlay != null) EndPlay();
             }
         }
 
