@@ -106,6 +106,10 @@ Public Class frmPrincipal
         frmContatos.Show()
     End Sub
 
+    Private Sub SobreToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SobreToolStripMenuItem.Click
+        frmSobre.Show()
+    End Sub
+
     Private Sub ConfiguracoesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfiguracoesToolStripMenuItem.Click
         frmAssistente.Show()
     End Sub

@@ -19,7 +19,7 @@ Public Class AUPx
     Public Sub ExecDownload()
         Try
             Me.lbStatus.Text = "Excluindo cache..."
-            Kill(_EndereçoLocal)
+            Kill(Application.StartupPath & "\" & _EndereçoLocal)
         Catch
         End Try
         Me.lbStatus.Text = "Baixando atualização..."
@@ -47,7 +47,7 @@ Public Class AUPx
         Dim wc As New System.Net.WebClient
         Using stream As System.IO.Stream = wc.OpenRead(New Uri(_EndereçoDownload))
             Using wc
-                Dim writeStream As System.IO.Stream = New System.IO.FileStream(_EndereçoLocal, System.IO.FileMode.Create, System.IO.FileAccess.Write, IO.FileShare.None)
+                Dim writeStream As System.IO.Stream = New System.IO.FileStream(Application.StartupPath & "\" & _EndereçoLocal, System.IO.FileMode.Create, System.IO.FileAccess.Write, IO.FileShare.None)
                 Dim Length As Integer = 0
                 Dim RealLenght() As Byte = New Byte(CInt(ByteTotal)) {}
                 Length = stream.Read(RealLenght, 0, RealLenght.Length)
@@ -164,12 +164,12 @@ Public Class AUPx
         Catch
         End Try
 
-        If IO.File.Exists(_EndereçoLocal) = True Then
+        If IO.File.Exists(Application.StartupPath & "\" & _EndereçoLocal) = True Then
             Try
                 Dim Executar As New Process
                 Executar.StartInfo.Arguments = "/SILENT /NORESTART"
                 Executar.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
-                Executar.StartInfo.FileName = _EndereçoLocal
+                Executar.StartInfo.FileName = Application.StartupPath & "\" & _EndereçoLocal
                 Executar.StartInfo.WorkingDirectory = Application.StartupPath
                 Executar.Start()
                 Executar = Nothing
@@ -187,7 +187,7 @@ Public Class AUPx
             Catch
             End Try
             Try
-                WebClient1.DownloadFile(New Uri(_EndereçoArquivoVersao), _EndereçoArquivoVersaoLocal.Substring(_EndereçoArquivoVersaoLocal.LastIndexOf("\") + 1))
+                WebClient1.DownloadFile(New Uri(_EndereçoArquivoVersao), _EndereçoArquivoVersaoLocal)
             Catch
             End Try
             If IO.File.Exists(_EndereçoArquivoVersaoLocal) Then
@@ -198,7 +198,7 @@ Public Class AUPx
                 If cod = "" Then Exit Function
                 Try
                     Dim contador As Integer = 0
-                    contador = CInt(_VersaoNoLocal)
+                    contador = CInt(_VersaoNoLocal.Replace(".", ""))
                     cod = cod.Replace(".", "")
                     If contador < CInt(cod) Then
                         RaiseEvent NovaVersaoDisponivelEncontrada()
