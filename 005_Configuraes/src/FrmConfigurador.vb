@@ -71,7 +71,7 @@ Public Class frmConfigurador
 
     Private Sub LansaroCarregaConfiguracoes()
         'Aabre o arquivo INI , caso exista
-        If (File.Exists(Application.StartupPath & "\Config.ini")) Then
+        If (File.Exists(Application.StartupPath & "\config.ini")) Then
             'Carrega as configurações do arquivo INI
             diretorio = ini.GetString("configuracoes", "diretorioAudio", "c:\lansaro")
             formato = ini.GetString("configuracoes", "TipoArquivo", "wav")

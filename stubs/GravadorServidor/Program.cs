@@ -8,7 +8,8 @@
 // UDP datagrams of a 2-byte sequence number and 160 samples, every 20 ms, to the requester's
 // port 2005, until "KILL;" or the end of the file. The WAV is <audio>/canal<n+1>.wav when <audio>
 // is a folder holding it, else the <audio> file itself.
-// Usage: mono GravadorServidor.exe <data file> [channels] [audio: WAV file or folder]
+// One instance runs per program file: a new start ends the one before (see Instancia.cs).
+// Usage: mono GravadorServidor.exe [<data file> [channels] [audio: WAV file or folder]]
 namespace GravadorServidor
 {
     using System;
@@ -21,10 +22,13 @@ namespace GravadorServidor
     {
         public static int Main(string[] args)
         {
+            Instancia.Unica();
             if (args.Length < 1)
             {
-                Console.Error.WriteLine("uso: GravadorServidor.exe <arquivo de dados> [canais]");
-                return 2;
+                // Started with no data file (as the recorder configurator starts it): it stays up
+                // as the recording program and sends nothing.
+                Console.Error.WriteLine("sem arquivo de dados: nenhum estado é enviado");
+                Thread.Sleep(Timeout.Infinite);
             }
             string arquivo = args[0].Replace('\\', '/');
             int canais = args.Length > 1 ? int.Parse(args[1]) : 4;
