@@ -469,6 +469,9 @@ Partial Public Class frmLigacoes
 
     Private Sub EnviarPorEmailToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnviarPorEmailToolStripMenuItem.Click
         Dim args As String
+        ' The menu is closed before the wait below: on Mono an open menu keeps the mouse, and the
+        ' sender program could not be used.
+        MenuDeContexto.Close()
 
         For Each row As System.Windows.Forms.DataGridViewRow In DataGridView1.SelectedRows
             ' When the file is missing, the whole path is lowercased and mp3/wav swapped
@@ -485,13 +488,15 @@ Partial Public Class frmLigacoes
                     Me.DataGridView1.Rows(row.Index).DefaultCellStyle.ForeColor = Color.Red
                 Catch : End Try
             End If
-            ' Paths are joined with ";" and passed after -a. An initially unset args acts as empty
-            ' with &.
-            args = args & arquivoAudio & ";"
+            ' Paths are joined with ";" and passed after -a, each in quotes so that its
+            ' backslashes and spaces reach the program as they are. An initially unset args acts
+            ' as empty with &.
+            args = args & Chr(34) & arquivoAudio & Chr(34) & ";"
         Next
         Try
-            ' WaitForExit blocks this form until the sender program closes.
-            Process.Start(Application.StartupPath & "\EnviaEmail.exe", " -a " & args).WaitForExit()
+            ' WaitForExit blocks this form until the sender program closes. The path is joined with the
+            ' system's separator: Mono takes the program's folder from it.
+            Process.Start(IO.Path.Combine(Application.StartupPath, "EnviaEmail.exe"), " -a " & args).WaitForExit()
         Catch ex As Exception
             MsgBox("Erro ao enviar email, " & ex.Message, MsgBoxStyle.Critical)
         End Try
