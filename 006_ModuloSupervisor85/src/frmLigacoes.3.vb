@@ -472,6 +472,7 @@ Partial Public Class frmLigacoes
         ' The menu is closed before the wait below: on Mono an open menu keeps the mouse, and the
         ' sender program could not be used.
         MenuDeContexto.Close()
+        Application.DoEvents()
 
         For Each row As System.Windows.Forms.DataGridViewRow In DataGridView1.SelectedRows
             ' When the file is missing, the whole path is lowercased and mp3/wav swapped

@@ -1,0 +1,72 @@
+Imports Xunit
+Imports Microsoft.Win32
+
+''' <summary>
+''' The e-mail sender (008) through modEmails, Module1 and its form, against the SMTP stand-in on
+''' loopback (port 25, as the code sends).
+''' </summary>
+Public Class EmailTests
+    Implements IDisposable
+
+    Private Shared servidor As Net.Sockets.TcpListener
+    Private Shared ReadOnly correio As String = IO.Path.Combine(IO.Path.GetTempPath(), "correio-testes")
+    Private ReadOnly banco As New BancoDeTeste()
+
+    Public Sub New()
+        If servidor Is Nothing Then servidor = SmtpServidor.Program.Inicia(correio, 25)
+        For Each arquivo As String In IO.Directory.GetFiles(correio)
+            IO.File.Delete(arquivo)
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        banco.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Enviar_MensagemComDestinatarioAssuntoEAnexos()
+        Dim wav As String = IO.Path.Combine(banco.Pasta, "ligacao.wav")
+        Dim mp3 As String = IO.Path.Combine(banco.Pasta, "outra.mp3")
+        CriaWav(wav, 0.5)
+        IO.File.WriteAllBytes(mp3, {1, 2, 3, 4, 5})
+        Dim retorno As String = SupervisorEmail.modEmails.fnEnviar("supervisor@example.com", "cliente@example.com", "Ligacoes de hoje", "Seguem.", "", wav & ";" & mp3 & ";", "", "127.0.0.1")
+        Assert.Equal("", retorno)
+        Dim mensagem As String = IO.File.ReadAllText(IO.Directory.GetFiles(correio, "*.eml").Single())
+        Assert.Contains("To: cliente@example.com", mensagem)
+        Assert.Contains("Subject: Ligacoes de hoje", mensagem)
+        Assert.Equal(IO.File.ReadAllBytes(wav), IO.File.ReadAllBytes(IO.Directory.GetFiles(correio, "*-ligacao.wav").Single()))
+        Assert.Equal(IO.File.ReadAllBytes(mp3), IO.File.ReadAllBytes(IO.Directory.GetFiles(correio, "*-outra.mp3").Single()))
+    End Sub
+
+    <Fact>
+    Public Sub Enviar_FalhaMostraOErroDoServidor()
+        Dim formulario As New SupervisorEmail.frmEnviaEmail()
+        formulario.txtDe.Text = "supervisor@example.com"
+        formulario.txtDestinatario.Text = "cliente@example.com"
+        formulario.txtAssunto.Text = "teste"
+        formulario.txtSSMTP.Text = "127.0.0.2"
+        Dim dialogos As List(Of String) = RespondeDialogos(Sub() Chama(formulario, "cmdEnviar_Click", Nothing, EventArgs.Empty))
+        Assert.Contains(dialogos, Function(d) d.Contains("Erro ao enviar email! o sistema retornou: "))
+        Assert.True(formulario.cmdEnviar.Enabled)
+        Assert.Empty(IO.Directory.GetFiles(correio))
+        formulario.Dispose()
+        SupervisorEmail.My.MyProject.Forms.frmEnvio = Nothing
+    End Sub
+
+    <Fact>
+    Public Sub Configuracoes_SalvarEGuardaNoRegistroECarregar()
+        Dim chave As String = "SOFTWARE\LANSARO\SupervisorEmailConfigs\"
+        Dim formulario As New SupervisorEmail.frmEnviaEmail()
+        formulario.txtNome.Text = "Supervisor"
+        formulario.txtDe.Text = "supervisor@example.com"
+        formulario.txtSenha.Text = "segredo"
+        formulario.txtSSMTP.Text = "localhost"
+        Chama(formulario, "cmdSalvar_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("localhost", SupervisorEmail.Module1.fnRegValue(RegistryHive.LocalMachine, chave, "SSMTPEmail"))
+        Assert.Equal("supervisor@example.com", SupervisorEmail.Module1.fnRegValue(RegistryHive.LocalMachine, chave, "ContaEmail"))
+        Dim erro As String = ""
+        Assert.Null(SupervisorEmail.Module1.fnRegValue(RegistryHive.LocalMachine, chave, "NaoExiste", erro))
+        Assert.Equal("No value found for requested registry key", erro)
+        formulario.Dispose()
+    End Sub
+End Class
