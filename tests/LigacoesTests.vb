@@ -383,4 +383,14 @@ Public Class LigacoesMenuTests
         Assert.True(Espera(Function() IO.File.Exists(IO.Path.Combine(Application.StartupPath, "wmplayer.log")), 5))
         Assert.Contains("000220261215101500RXE202B1144556677.wav (encontrado)", IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "wmplayer.log")))
     End Sub
+
+    <Fact>
+    Public Sub Copiar_NumeroERelatorioVaoParaAAreaDeTransferencia()
+        Chama(lista, "CopiarNúmeroToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("1144556677", Clipboard.GetText())
+        RespondeDialogos(Sub() Chama(lista, "CopiarRelatórioToolStripMenuItem_Click", Nothing, EventArgs.Empty))
+        Dim relatorio As String = Clipboard.GetText()
+        Assert.Contains("1144556677", relatorio)
+        Assert.Contains("1133224455", relatorio)
+    End Sub
 End Class
