@@ -69,4 +69,49 @@ Public Class EmailTests
         Assert.Equal("No value found for requested registry key", erro)
         formulario.Dispose()
     End Sub
+
+    ''' <summary>Runs xdotool (a user's mouse and keyboard on the display) and returns its output.</summary>
+    Private Shared Function Xdotool(ByVal argumentos As String) As String
+        Dim inicio As New ProcessStartInfo("xdotool", argumentos) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using processo As Process = Process.Start(inicio)
+            Dim saida As String = processo.StandardOutput.ReadToEnd()
+            processo.WaitForExit()
+            Return saida.Trim()
+        End Using
+    End Function
+
+    Private Shared Sub Clica(ByVal nome As String)
+        Dim janela As String = Xdotool("search --sync --onlyvisible --name ""^" & nome & "$""").Split(ControlChars.Lf).First()
+        Xdotool("mousemove --window " & janela & " 10 8 click 1")
+    End Sub
+
+    <Fact>
+    Public Sub Programa_ComArquivosEnviaESemArquivosAvisaESai()
+        Dim chave As String = "SOFTWARE\LANSARO\SupervisorEmailConfigs\"
+        SupervisorEmail.Module1.fnWriteToRegistry(RegistryHive.LocalMachine, chave, "ContaEmail", "supervisor@example.com")
+        SupervisorEmail.Module1.fnWriteToRegistry(RegistryHive.LocalMachine, chave, "SSMTPEmail", "127.0.0.1")
+        Dim wav As String = IO.Path.Combine(banco.Pasta, "ligacao.wav")
+        Dim mp3 As String = IO.Path.Combine(banco.Pasta, "gravacao.mp3")
+        CriaWav(wav, 0.5)
+        IO.File.WriteAllBytes(mp3, {9, 8, 7})
+        Dim programa As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "EnviaEmail.exe")
+
+        Using envio As Process = Process.Start(programa, " -a """ & wav & """;""" & mp3 & """;")
+            Xdotool("search --sync --onlyvisible --name ""^Envio de email$""")
+            Threading.Thread.Sleep(500)
+            Xdotool("type --delay 20 cliente@example.com")
+            Clica("Enviar")
+            Clica("OK")
+            Assert.True(envio.WaitForExit(15000))
+        End Using
+        Assert.Contains("To: cliente@example.com", IO.File.ReadAllText(IO.Directory.GetFiles(correio, "*.eml").Single()))
+        Assert.Equal(IO.File.ReadAllBytes(wav), IO.File.ReadAllBytes(IO.Directory.GetFiles(correio, "*-ligacao.wav").Single()))
+        Assert.Equal({9, 8, 7}, IO.File.ReadAllBytes(IO.Directory.GetFiles(correio, "*-gravacao.mp3").Single()).Select(Function(b) CInt(b)))
+
+        Using semArquivos As Process = Process.Start(programa)
+            Clica("OK")
+            Assert.True(semArquivos.WaitForExit(15000))
+        End Using
+        Assert.Single(IO.Directory.GetFiles(correio, "*.eml"))
+    End Sub
 End Class
