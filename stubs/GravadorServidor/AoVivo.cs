@@ -9,6 +9,7 @@ namespace GravadorServidor
     using System.Text;
     using System.Text.RegularExpressions;
     using System.Threading;
+    using NAudio.Wave;
 
     public static class AoVivo
     {
@@ -108,34 +109,25 @@ namespace GravadorServidor
         /// <summary>A PCM WAV file's samples as 8-bit unsigned, 8 kHz, mono.</summary>
         public static byte[] Amostras8k(string arquivo)
         {
-            byte[] dados = File.ReadAllBytes(arquivo);
-            int canais = 1, taxa = 8000, bits = 8, inicio = 0, tamanho = 0;
-            for (int at = 12; at + 8 <= dados.Length;)
+            byte[] dados;
+            int canais, taxa, bits;
+            using (var leitor = new WaveFileReader(arquivo))
+            using (var pcm = new MemoryStream())
             {
-                string id = Encoding.ASCII.GetString(dados, at, 4);
-                int size = BitConverter.ToInt32(dados, at + 4);
-                if (id == "fmt ")
-                {
-                    canais = BitConverter.ToInt16(dados, at + 10);
-                    taxa = BitConverter.ToInt32(dados, at + 12);
-                    bits = BitConverter.ToInt16(dados, at + 22);
-                }
-                else if (id == "data")
-                {
-                    inicio = at + 8;
-                    tamanho = Math.Min(size, dados.Length - inicio);
-                    break;
-                }
-                at += 8 + size + (size & 1);
+                canais = leitor.WaveFormat.Channels;
+                taxa = leitor.WaveFormat.SampleRate;
+                bits = leitor.WaveFormat.BitsPerSample;
+                leitor.CopyTo(pcm, leitor.BlockAlign * 4096);
+                dados = pcm.ToArray();
             }
             int bloco = canais * bits / 8;
-            int quadros = tamanho / bloco;
+            int quadros = dados.Length / bloco;
             int saida = (int)((long)quadros * 8000 / taxa);
             var amostras = new byte[saida];
             for (int i = 0; i < saida; i++)
             {
                 int quadro = (int)((long)i * taxa / 8000);
-                int at = inicio + quadro * bloco;
+                int at = quadro * bloco;
                 amostras[i] = bits == 8 ? dados[at] : (byte)((BitConverter.ToInt16(dados, at) >> 8) + 128);
             }
             return amostras;

@@ -5,7 +5,7 @@ namespace NCTAudioFile3Lib
 {
     using System;
     using System.IO;
-    using System.Text;
+    using NAudio.Wave;
 
     public interface AudioInfo
     {
@@ -69,33 +69,17 @@ namespace NCTAudioFile3Lib
         {
         }
 
-        /// <summary>Reads a PCM WAV file's fmt and data chunks.</summary>
+        /// <summary>Reads a PCM WAV file's format and samples (through NAudio).</summary>
         public void OpenFile(string FileName)
         {
-            byte[] arquivo = File.ReadAllBytes(FileName);
-            if (arquivo.Length < 12 || Encoding.ASCII.GetString(arquivo, 0, 4) != "RIFF" || Encoding.ASCII.GetString(arquivo, 8, 4) != "WAVE")
+            using (var leitor = new WaveFileReader(FileName))
+            using (var pcm = new MemoryStream())
             {
-                throw new InvalidDataException("Not a WAV file: " + FileName);
-            }
-            int at = 12;
-            while (at + 8 <= arquivo.Length)
-            {
-                string id = Encoding.ASCII.GetString(arquivo, at, 4);
-                int size = BitConverter.ToInt32(arquivo, at + 4);
-                if (id == "fmt ")
-                {
-                    Channels = BitConverter.ToInt16(arquivo, at + 10);
-                    SampleRate = BitConverter.ToInt32(arquivo, at + 12);
-                    SampleSize = BitConverter.ToInt16(arquivo, at + 22);
-                }
-                else if (id == "data")
-                {
-                    int length = (int)Math.Min((uint)size, (uint)(arquivo.Length - at - 8));
-                    data = new byte[length];
-                    Array.Copy(arquivo, at + 8, data, 0, length);
-                    break;
-                }
-                at += 8 + size + (size & 1);
+                Channels = leitor.WaveFormat.Channels;
+                SampleRate = leitor.WaveFormat.SampleRate;
+                SampleSize = leitor.WaveFormat.BitsPerSample;
+                leitor.CopyTo(pcm, leitor.BlockAlign * 4096);
+                data = pcm.ToArray();
             }
             position = 0;
         }
