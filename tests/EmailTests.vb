@@ -49,8 +49,12 @@ Public Class EmailTests
         Assert.Contains(dialogos, Function(d) d.Contains("Erro ao enviar email! o sistema retornou: "))
         Assert.True(formulario.cmdEnviar.Enabled)
         Assert.Empty(IO.Directory.GetFiles(correio))
+        ' The program leaves "Enviando..." shown after a failed send; the test takes it off the
+        ' screen before the next one.
+        SupervisorEmail.My.MyProject.Forms.frmEnvio.Close()
         formulario.Dispose()
         SupervisorEmail.My.MyProject.Forms.frmEnvio = Nothing
+        Espera(Function() False, 0.5)
     End Sub
 
     <Fact>
@@ -70,19 +74,37 @@ Public Class EmailTests
         formulario.Dispose()
     End Sub
 
-    ''' <summary>Runs xdotool (a user's mouse and keyboard on the display) and returns its output.</summary>
-    Private Shared Function Xdotool(ByVal argumentos As String) As String
+    ''' <summary>
+    ''' Runs xdotool (a user's mouse and keyboard on the display) and returns its output; fails the
+    ''' test when it has not finished within segundos (a window that never appears).
+    ''' </summary>
+    Private Shared Function Xdotool(ByVal argumentos As String, Optional ByVal segundos As Integer = 30) As String
         Dim inicio As New ProcessStartInfo("xdotool", argumentos) With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Using processo As Process = Process.Start(inicio)
-            Dim saida As String = processo.StandardOutput.ReadToEnd()
-            processo.WaitForExit()
-            Return saida.Trim()
+            Dim saida As Threading.Tasks.Task(Of String) = processo.StandardOutput.ReadToEndAsync()
+            If Not processo.WaitForExit(segundos * 1000) Then
+                processo.Kill()
+                Assert.Fail("xdotool " & argumentos & ": nada em " & segundos & " s")
+            End If
+            Return saida.Result.Trim()
         End Using
     End Function
 
+    ''' <summary>The id of the visible window whose title is nome, waited for.</summary>
+    Private Shared Function Janela(ByVal nome As String) As String
+        Return Xdotool("search --sync --onlyvisible --name ""^" & nome & "$""").Split(ControlChars.Lf).First()
+    End Function
+
     Private Shared Sub Clica(ByVal nome As String)
-        Dim janela As String = Xdotool("search --sync --onlyvisible --name ""^" & nome & "$""").Split(ControlChars.Lf).First()
-        Xdotool("mousemove --window " & janela & " 10 8 click 1")
+        Xdotool("mousemove --window " & Janela(nome) & " 10 8 click 1")
+    End Sub
+
+    ''' <summary>Ends a program the test started, when it is still running.</summary>
+    Private Shared Sub Encerra(ByVal programa As Process)
+        If Not programa.HasExited Then
+            programa.Kill()
+            programa.WaitForExit(5000)
+        End If
     End Sub
 
     <Fact>
@@ -96,22 +118,30 @@ Public Class EmailTests
         IO.File.WriteAllBytes(mp3, {9, 8, 7})
         Dim programa As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "EnviaEmail.exe")
 
-        Using envio As Process = Process.Start(programa, " -a """ & wav & """;""" & mp3 & """;")
-            Xdotool("search --sync --onlyvisible --name ""^Envio de email$""")
-            Threading.Thread.Sleep(500)
+        Dim envio As Process = Process.Start(programa, " -a """ & wav & """;""" & mp3 & """;")
+        Try
+            ' Typed into the sender's own window (its recipient box holds the focus), given the
+            ' keyboard whatever window had it or lies under the pointer.
+            Xdotool("windowfocus --sync " & Janela("Envio de email"))
+            Threading.Thread.Sleep(300)
             Xdotool("type --delay 20 cliente@example.com")
             Clica("Enviar")
             Clica("OK")
             Assert.True(envio.WaitForExit(15000))
-        End Using
+        Finally
+            Encerra(envio)
+        End Try
         Assert.Contains("To: cliente@example.com", IO.File.ReadAllText(IO.Directory.GetFiles(correio, "*.eml").Single()))
         Assert.Equal(IO.File.ReadAllBytes(wav), IO.File.ReadAllBytes(IO.Directory.GetFiles(correio, "*-ligacao.wav").Single()))
         Assert.Equal({9, 8, 7}, IO.File.ReadAllBytes(IO.Directory.GetFiles(correio, "*-gravacao.mp3").Single()).Select(Function(b) CInt(b)))
 
-        Using semArquivos As Process = Process.Start(programa)
+        Dim semArquivos As Process = Process.Start(programa)
+        Try
             Clica("OK")
             Assert.True(semArquivos.WaitForExit(15000))
-        End Using
+        Finally
+            Encerra(semArquivos)
+        End Try
         Assert.Single(IO.Directory.GetFiles(correio, "*.eml"))
     End Sub
 End Class

@@ -9,6 +9,7 @@ Public Module Telas
     ''' <summary>
     ''' Runs acao while a timer answers each modal dialog that opens (types resposta into its text
     ''' box, when given, and accepts it). Returns each dialog's caption and message.
+    ''' A dialog that does not close after five accepts is disposed.
     ''' </summary>
     Public Function RespondeDialogos(ByVal acao As Action, Optional ByVal resposta As String = Nothing) As List(Of String)
         Dim vistos As New List(Of String)
@@ -22,7 +23,13 @@ Public Module Telas
                     If dialogo Is Nothing Then Return
                     Dim vezes As Integer = 0
                     tentativas.TryGetValue(dialogo, vezes)
-                    If vezes >= 5 Then Return
+                    If vezes >= 5 Then
+                        ' A dialog that five accepts did not close is taken off, so the call
+                        ' returns and the test fails on what it saw instead of waiting forever.
+                        vistos.Add(dialogo.Text & "|sem resposta")
+                        dialogo.Dispose()
+                        Return
+                    End If
                     tentativas(dialogo) = vezes + 1
                     If vezes = 0 Then
                         Dim campo As FieldInfo = dialogo.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
