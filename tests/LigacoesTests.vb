@@ -101,6 +101,12 @@ Public Class LigacoesTests
         Assert.Equal({"205"}, Pesquisa().Select(Function(r) r.Cells("Telefone").Value.ToString()))
         lista.chkFiltrarInternoCaptura.Checked = False
 
+        lista.chkMesAtual.Checked = True
+        Assert.Equal(New Date(Now.Year, Now.Month, 1), lista.dtInicio.Value.Date)
+        Assert.Equal(New Date(Now.Year, Now.Month, 1).AddMonths(1).AddDays(-1), lista.dtFinal.Value.Date)
+        Assert.Equal(3, lista.DataGridView1.Rows.Count)
+        lista.chkMesAtual.Checked = False
+
         lista.dtInicio.Value = Now.AddDays(-60)
         Assert.Equal(4, Pesquisa().Count)
         ListaDeTelefoneBloqueio.Add("33224455")
@@ -192,11 +198,11 @@ Public Class LigacoesMenuTests
         lista.DataGridView1.CurrentCell = lista.DataGridView1(2, 0)
     End Sub
 
-    Private ReadOnly programas() As String = {"acmi.exe", "lame.exe", "wmplayer.exe"}
+    Private ReadOnly programas() As String = {"acmi.exe", "lame.exe", "wmplayer.exe", "explorer"}
 
     Public Sub Dispose() Implements IDisposable.Dispose
         banco.Dispose()
-        For Each arquivo As String In programas.Concat({"acmi.log", "wmplayer.log", "RecordCD.list"})
+        For Each arquivo As String In programas.Concat({"acmi.log", "wmplayer.log", "explorer.log", "RecordCD.list"})
             IO.File.Delete(IO.Path.Combine(Application.StartupPath, arquivo))
         Next
     End Sub
@@ -259,16 +265,46 @@ Public Class LigacoesMenuTests
     End Sub
 
     <Fact>
-    Public Sub ExportarPdf_GeraODocumentoComAsLinhas()
+    Public Sub ExportarPdf_GeraODocumentoComAsLinhasEMostraOArquivo()
         Dim pdf As String = IO.Path.Combine(banco.Pasta, "ligacoes.pdf")
+        ' The file manager is started by name from the current folder, the program's folder as started.
+        Dim pasta As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Application.StartupPath
         Try
             RespondeDialogos(Sub() Chama(lista, "ArquivoPdfToolStripMenuItem_Click", Nothing, EventArgs.Empty), pdf)
-        Catch ex As Reflection.TargetInvocationException
-            ' The export ends by opening the file manager (explorer), which is not here.
+        Finally
+            Environment.CurrentDirectory = pasta
         End Try
         Assert.True(IO.File.Exists(pdf))
         Assert.StartsWith("%PDF", IO.File.ReadAllText(pdf).Substring(0, 4))
         Assert.True(New IO.FileInfo(pdf).Length > 1000)
+        Assert.True(Espera(Function() IO.File.Exists(IO.Path.Combine(Application.StartupPath, "explorer.log")), 5))
+        Assert.Contains(pdf & " (encontrado)", IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "explorer.log")))
+    End Sub
+
+    <Fact>
+    Public Sub Opcoes_TocarContinuamenteEPlayerDoWindowsValemNaProximaCarga()
+        ' Without ConfigInstancia.ini the load reads the instance GRAVADOR.
+        modBasicFunctions.NomeInstancia = "GRAVADOR"
+        Chama(lista, "TocarContinuamenteToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+        Chama(lista, "UsarPlayerDoWindowsToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+        Preferencias = New xconfig()
+        fnCarregaConfigurações()
+        Assert.True(Preferencias.TocarContinuadamente)
+        Assert.True(Preferencias.UsarPlayerDoWindows)
+
+        Chama(lista, "TocarContinuamenteToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+        Chama(lista, "UsarPlayerDoWindowsToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+        Preferencias = New xconfig()
+        fnCarregaConfigurações()
+        Assert.False(Preferencias.TocarContinuadamente)
+        Assert.False(Preferencias.UsarPlayerDoWindows)
+    End Sub
+
+    <Fact>
+    Public Sub DuploClique_TocaALigacao()
+        Chama(lista.DataGridView1, "OnCellDoubleClick", New DataGridViewCellEventArgs(2, 0))
+        Assert.Equal("PLAY", lista.lbPlStatus.Text)
     End Sub
 
     <Fact>
@@ -348,6 +384,16 @@ Public Class LigacoesMenuTests
         lista.SliderPlay.Value = 10
         Chama(lista, "SliderPlay_MouseUp", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
         Assert.True(Espera(Function() lista.SliderPlay.Value >= 10 AndAlso lista.SliderPlay.Value < 60, 1))
+        ' Dragged to the end: playback stops there, with no block past the last one.
+        lista.SliderPlay.Value = 100
+        Dim erros As List(Of String) = RespondeDialogos(
+            Sub()
+                Chama(lista, "SliderPlay_MouseUp", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                Assert.True(Espera(Function() lista.BtnPlay.Visible, 2))
+            End Sub)
+        Assert.Empty(erros)
+        Assert.Equal(100, lista.SliderPlay.Value)
+        Chama(lista, "BtnPlay_Click", Nothing, EventArgs.Empty)
 
         Chama(lista, "BtnStopPlay_Click", Nothing, EventArgs.Empty)
         Assert.Equal("STOP", lista.lbPlStatus.Text)

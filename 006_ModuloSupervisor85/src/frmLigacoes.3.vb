@@ -312,12 +312,12 @@ Partial Public Class frmLigacoes
         If UsarPlayerDoWindowsToolStripMenuItem.Checked = False Then
             UsarPlayerDoWindowsToolStripMenuItem.Checked = True
 
-            ' The check is flipped first, so the registry value (1 or 0) and Preferencias both
-            ' receive the new state.
+            ' The check is flipped first, so the registry value ("True" or "False", as
+            ' fnCarregaConfigurações reads it) and Preferencias both receive the new state.
             fnEscreveNoRegistro(RegistryHive.LocalMachine, _
                                 "Software\gravador\" & NomeInstancia & "\CONFIG", _
                                 "UsarPlayerDoWindows", _
-                                (IIf(UsarPlayerDoWindowsToolStripMenuItem.Checked, 1, 0)))
+                                UsarPlayerDoWindowsToolStripMenuItem.Checked)
 
             Preferencias.UsarPlayerDoWindows = IIf(UsarPlayerDoWindowsToolStripMenuItem.Checked, True, False)
         Else
@@ -326,7 +326,7 @@ Partial Public Class frmLigacoes
             fnEscreveNoRegistro(RegistryHive.LocalMachine, _
                                 "Software\gravador\" & NomeInstancia & "\CONFIG", _
                                 "UsarPlayerDoWindows", _
-                                (IIf(UsarPlayerDoWindowsToolStripMenuItem.Checked, 1, 0)))
+                                UsarPlayerDoWindowsToolStripMenuItem.Checked)
 
             Preferencias.UsarPlayerDoWindows = IIf(UsarPlayerDoWindowsToolStripMenuItem.Checked, True, False)
         End If
@@ -339,7 +339,7 @@ Partial Public Class frmLigacoes
             fnEscreveNoRegistro(RegistryHive.LocalMachine, _
                                 "Software\gravador\" & NomeInstancia & "\CONFIG", _
                                 "TocarContinuamente", _
-                                1)
+                                True)
 
             Preferencias.TocarContinuadamente = True
         Else
@@ -348,7 +348,7 @@ Partial Public Class frmLigacoes
             fnEscreveNoRegistro(RegistryHive.LocalMachine, _
                                "Software\gravador\" & NomeInstancia & "\CONFIG", _
                                "TocarContinuamente", _
-                               0)
+                               False)
 
             Preferencias.TocarContinuadamente = False
 

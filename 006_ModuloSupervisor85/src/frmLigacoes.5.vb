@@ -13,7 +13,7 @@ Partial Public Class frmLigacoes
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub DataGridView1_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentDoubleClick
+    Private Sub DataGridView1_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
 
         Dim diretorio As String = ""
 
@@ -556,8 +556,8 @@ Partial Public Class frmLigacoes
     Private Sub chkMesAtual_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkMesAtual.CheckedChanged
         If chkMesAtual.CheckState = CheckState.Checked Then
             ' Checking runs the search at once. Unchecking does not restore the previous dates.
-            dtInicio.Text = GetFirstDayOfMonth(Now)
-            dtFinal.Text = GetLastDayOfMonth(Now)
+            dtInicio.Value = GetFirstDayOfMonth(Now)
+            dtFinal.Value = GetLastDayOfMonth(Now)
             cmdPesquisar_Click(Nothing, Nothing)
         End If
     End Sub

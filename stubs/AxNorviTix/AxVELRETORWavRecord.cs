@@ -97,10 +97,14 @@ namespace AxNorviTix
             return Millisec / BlockMilliseconds;
         }
 
+        /// <summary>No block past the file's last one is reported, also after a Seek to the end.</summary>
         private void NextBlock()
         {
-            block++;
-            eventMulticaster.BlockPlay(block);
+            if (block < blocks)
+            {
+                block++;
+                eventMulticaster.BlockPlay(block);
+            }
             if (block >= blocks)
             {
                 clock.Stop();
