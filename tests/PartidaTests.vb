@@ -136,6 +136,22 @@ Public Class PartidaTests
     End Sub
 
     <Fact>
+    Public Sub Recepcao_SegundoSupervisorTomaOutraPorta()
+        sbConfiguraPas(2)
+        Assert.True(Global.ModuloSupervisor85.My.MyProject.Forms.frmPrincipal.fnConfiguraRecepcaoProtocolos())
+        Dim segundo As New frmPrincipal()
+        Try
+            Assert.True(segundo.fnConfiguraRecepcaoProtocolos())
+            Dim portas As List(Of Object) = banco.Consulta("select Porta from supervisores")
+            Assert.Equal(2, portas.Select(Function(p) CInt(p)).Distinct().Count())
+        Finally
+            Chama(segundo, "fnParaRecepcao")
+            segundo.fnRemoveHost()
+            segundo.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LinhaDeEstado_ForaDoFormatoEhIgnorada()
         Dim principal As frmPrincipal = Global.ModuloSupervisor85.My.MyProject.Forms.frmPrincipal
         Assert.Equal(0, principal.fnProcessaEstado("x;ocupado;1;2;;a;1"))

@@ -60,6 +60,7 @@ Public Class SobreTests
                              Assert.True(Espera(Function() IO.File.Exists(IO.Path.Combine(Application.StartupPath, "AgUpdate.log")), 15))
                          End Sub)
         Assert.True(sobre.AuPx1.Visible)
+        Assert.False(sobre.timeOut.Enabled)
         Assert.Equal(New IO.FileInfo(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "AgUpdate.exe")).Length, New IO.FileInfo(IO.Path.Combine(Application.StartupPath, "AgUpdate.exe")).Length)
         Assert.Contains("instalador iniciado: /SILENT /NORESTART", IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "AgUpdate.log")))
     End Sub
@@ -70,6 +71,7 @@ Public Class SobreTests
         Dim dialogos As List(Of String) = RespondeDialogos(Sub() Chama(sobre, "Label5_Click", Nothing, EventArgs.Empty))
         Assert.Contains(dialogos, Function(d) d.Contains("Não foi encontrado uma versão deste software mais recente"))
         Assert.Equal("Esta versão é a mais recente.", sobre.lblLinkVesao.Text)
+        Assert.False(sobre.timeOut.Enabled)
         Assert.False(IO.File.Exists(IO.Path.Combine(Application.StartupPath, "AgUpdate.exe")))
     End Sub
 

@@ -288,11 +288,17 @@ Public Class frmPrincipal
             End If
             If receptor Is Nothing Then
                 For porta As Integer = PortaRecepcaoPadrao To PortaRecepcaoPadrao + 20
+                    ' Bound exclusively, so a port another supervisor holds is refused and the
+                    ' next one is taken (New UdpClient(porta) reuses the address under Mono).
+                    Dim socket As New Net.Sockets.UdpClient()
                     Try
-                        receptor = New Net.Sockets.UdpClient(porta)
+                        socket.ExclusiveAddressUse = True
+                        socket.Client.Bind(New Net.IPEndPoint(Net.IPAddress.Any, porta))
+                        receptor = socket
                         portaRecepcao = porta
                         Exit For
                     Catch
+                        socket.Close()
                     End Try
                 Next
             End If

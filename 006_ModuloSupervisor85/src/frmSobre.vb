@@ -21,8 +21,8 @@ Public Class frmSobre
     Private Sub Label5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblLinkVesao.Click
         lblLinkVesao.Text = "Procurando por atualização..."
         Application.DoEvents()
-        AuPx1.fnVerificaPorAtualizaçãoOnline()
         timeOut.Enabled = True
+        AuPx1.fnVerificaPorAtualizaçãoOnline()
     End Sub
 
     Private Sub AuPx1_DownloadPacoteConcluido(ByVal sender As Object, ByVal e As System.EventArgs) Handles AuPx1.DownloadPacoteConcluido

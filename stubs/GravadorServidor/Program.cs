@@ -1,8 +1,10 @@
 // STAND-IN for the recording server, a host program that can't be had here. It reads the
 // supervisors registered in the data file's supervisores table and sends each of them, on this
-// machine (loopback) at its registered port, the state of a few channels as UDP status lines:
+// machine (loopback) at its registered port, every second, each channel's last state as a UDP
+// status line:
 //     canal;estado;bina;ramal;nome;arquivo;tipo        (estado: livre, ocupado, desconectado)
-// Each channel takes a call for 6 s in every 10 s, offset by its number, from a number of its own.
+// The states are its user's: each line read from its standard input in that format replaces its
+// channel's state. Until a line is given, channels 1 to <channels> are free.
 // Live listening: it accepts TCP connections on port 2004 (loopback); on "REQ;n" it sends the
 // samples of channel n+1's WAV file (8-bit, 8 kHz, mono, converted from the file's own format) as
 // UDP datagrams of a 2-byte sequence number and 160 samples, every 20 ms, to the requester's
@@ -37,14 +39,24 @@ namespace GravadorServidor
                 AoVivo.Audio = args[2];
                 new Thread(AoVivo.Escuta) { IsBackground = true }.Start();
             }
+            for (int canal = 1; canal <= canais; canal++)
+            {
+                Registra(canal + ";livre;;;;;1");
+            }
+            new Thread(LeEstados) { IsBackground = true }.Start();
             using (var udp = new UdpClient())
             {
-                for (long segundo = 0; ; segundo++)
+                while (true)
                 {
                     List<int> portas = Supervisores(arquivo);
-                    for (int canal = 1; canal <= canais; canal++)
+                    List<string> linhas;
+                    lock (estados)
                     {
-                        byte[] linha = Encoding.UTF8.GetBytes(Estado(canal, segundo));
+                        linhas = new List<string>(estados.Values);
+                    }
+                    foreach (string estado in linhas)
+                    {
+                        byte[] linha = Encoding.UTF8.GetBytes(estado);
                         foreach (int porta in portas)
                         {
                             udp.Send(linha, linha.Length, "127.0.0.1", porta);
@@ -55,13 +67,32 @@ namespace GravadorServidor
             }
         }
 
-        /// <summary>The status line of a channel at a given second of the simulation.</summary>
-        public static string Estado(int canal, long segundo)
+        /// <summary>Each channel's last state, by channel.</summary>
+        private static readonly SortedDictionary<int, string> estados = new SortedDictionary<int, string>();
+
+        private static void LeEstados()
         {
-            bool ocupado = (segundo + canal * 3) % 10 < 6;
-            string bina = ocupado ? "11" + (30000000 + canal * 1111).ToString() : "";
-            string arquivo = ocupado ? string.Format("{0:0000}{1:yyyyMMddHHmmss}RXE20{0}B{2}.wav", canal, DateTime.Now, bina) : "";
-            return string.Join(";", canal, ocupado ? "ocupado" : "livre", bina, "20" + canal, "", arquivo, 1);
+            string linha;
+            while ((linha = Console.In.ReadLine()) != null)
+            {
+                if (linha.Trim() != "" && !Registra(linha))
+                {
+                    Console.Error.WriteLine("fora do formato canal;estado;bina;ramal;nome;arquivo;tipo: " + linha);
+                }
+            }
+        }
+
+        /// <summary>Keeps a status line as its channel's state; false for a line that is not one.</summary>
+        public static bool Registra(string linha)
+        {
+            string[] campos = linha.Trim().Split(';');
+            int canal;
+            if (campos.Length != 7 || !int.TryParse(campos[0], out canal) || canal < 1) return false;
+            lock (estados)
+            {
+                estados[canal] = linha.Trim();
+            }
+            return true;
         }
 
         /// <summary>The ports of the supervisors registered in the data file.</summary>
