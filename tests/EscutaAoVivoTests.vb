@@ -28,6 +28,10 @@ Public Class EscutaAoVivoTests
         banco.Dispose()
     End Sub
 
+    Private Shared Function Campo(ByVal escuta As frmCEscutaAoVivo, ByVal nome As String) As Object
+        Return GetType(frmCEscutaAoVivo).GetField(nome, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(escuta)
+    End Function
+
     <Fact>
     Public Sub Escutar_ConectaPedeRecebeTocaEFechaNoFimDaLigacao()
         Dim escuta As frmCEscutaAoVivo = Global.ModuloSupervisor85.My.MyProject.Forms.frmCEscutaAoVivo
@@ -37,9 +41,11 @@ Public Class EscutaAoVivoTests
             Sub()
                 escuta.Show()
                 Assert.True(Espera(Function()
-                                       Dim arr As Byte() = CType(GetType(frmCEscutaAoVivo).GetField("Arr", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(escuta), Byte())
+                                       Dim arr As Byte() = CType(Campo(escuta, "Arr"), Byte())
                                        If arr IsNot Nothing AndAlso arr.Length > 18 + 320 AndAlso recebido Is Nothing Then recebido = arr
-                                       tocou = tocou OrElse escuta.Status1.Text = "Buffer: 100%"
+                                       ' Set when a full buffer goes to the player, until it has played ("Buffer: 100%"
+                                       ' shows only until the next datagram).
+                                       tocou = tocou OrElse CBool(Campo(escuta, "flagPlay"))
                                        Return tocou
                                    End Function, 10), "a reprodução não começou")
                 Assert.True(Espera(Function() Not escuta.Visible, 15), "a janela não fechou")
