@@ -207,6 +207,20 @@ Public Class LigacoesMenuTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' Runs acao in the program's folder as the current one: the player and the file manager are
+    ''' started by name from the current folder, the program's folder as started.
+    ''' </summary>
+    Private Shared Sub NaPastaDoPrograma(ByVal acao As Action)
+        Dim pasta As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Application.StartupPath
+        Try
+            acao()
+        Finally
+            Environment.CurrentDirectory = pasta
+        End Try
+    End Sub
+
     Private ReadOnly Property Codigo As Object
         Get
             Return lista.DataGridView1.CurrentRow.Cells("Código").Value
@@ -267,14 +281,7 @@ Public Class LigacoesMenuTests
     <Fact>
     Public Sub ExportarPdf_GeraODocumentoComAsLinhasEMostraOArquivo()
         Dim pdf As String = IO.Path.Combine(banco.Pasta, "ligacoes.pdf")
-        ' The file manager is started by name from the current folder, the program's folder as started.
-        Dim pasta As String = Environment.CurrentDirectory
-        Environment.CurrentDirectory = Application.StartupPath
-        Try
-            RespondeDialogos(Sub() Chama(lista, "ArquivoPdfToolStripMenuItem_Click", Nothing, EventArgs.Empty), pdf)
-        Finally
-            Environment.CurrentDirectory = pasta
-        End Try
+        NaPastaDoPrograma(Sub() RespondeDialogos(Sub() Chama(lista, "ArquivoPdfToolStripMenuItem_Click", Nothing, EventArgs.Empty), pdf))
         Assert.True(IO.File.Exists(pdf))
         Assert.StartsWith("%PDF", IO.File.ReadAllText(pdf).Substring(0, 4))
         Assert.True(New IO.FileInfo(pdf).Length > 1000)
@@ -418,14 +425,7 @@ Public Class LigacoesMenuTests
         IO.File.Delete(IO.Path.Combine(Application.StartupPath, "audio.wav"))
 
         Preferencias.UsarPlayerDoWindows = True
-        ' The player is started by name from the current folder, the program's folder as started.
-        Dim pasta As String = Environment.CurrentDirectory
-        Environment.CurrentDirectory = Application.StartupPath
-        Try
-            Chama(lista, "BtnPlay_Click", Nothing, EventArgs.Empty)
-        Finally
-            Environment.CurrentDirectory = pasta
-        End Try
+        NaPastaDoPrograma(Sub() Chama(lista, "BtnPlay_Click", Nothing, EventArgs.Empty))
         Assert.True(Espera(Function() IO.File.Exists(IO.Path.Combine(Application.StartupPath, "wmplayer.log")), 5))
         Assert.Contains("000220261215101500RXE202B1144556677.wav (encontrado)", IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "wmplayer.log")))
     End Sub

@@ -83,7 +83,7 @@ namespace GravadorServidor
         }
 
         /// <summary>Keeps a status line as its channel's state; false for a line that is not one.</summary>
-        public static bool Registra(string linha)
+        private static bool Registra(string linha)
         {
             string[] campos = linha.Trim().Split(';');
             int canal;

@@ -26,6 +26,19 @@ public static class Caminho
         return atual;
     }
 
+    /// <summary>
+    /// Appends "&lt;time&gt; &lt;acao&gt; &lt;file&gt; (encontrado|não encontrado)" to the log beside the
+    /// stand-in, for the file the arguments name; the exit code is 0 when the file exists.
+    /// </summary>
+    public static int Anota(string log, string acao, string argumentos)
+    {
+        string arquivo = Repara(argumentos);
+        bool existe = File.Exists(arquivo);
+        File.AppendAllText(Path.Combine(Pasta(), log),
+            string.Format("{0:yyyy-MM-dd HH:mm:ss} {1} {2} ({3})\n", System.DateTime.Now, acao, arquivo, existe ? "encontrado" : "não encontrado"));
+        return existe ? 0 : 1;
+    }
+
     /// <summary>The folder of the running stand-in.</summary>
     public static string Pasta()
     {
