@@ -475,11 +475,22 @@ namespace MSComctlLib {
         }
         
         /// <summary>
-        /// Runs the finalizer's cleanup now, then suppresses finalization so that cleanup does not
-        /// run a second time during collection.
+        /// Unadvises every sink and releases the connection point now, then suppresses finalization
+        /// so that cleanup does not run a second time during collection.
         /// </summary>
         public void Dispose() {
-            this.Finalize();
+            lock (this) {
+                if (m_ConnectionPoint != null) {
+                    int tmp_count = m_aEventSinkHelpers.Count;
+                    for (int i = 0; i < tmp_count; i++) {
+                        MSComctlLib.IProgressBarEvents_SinkHelper tmp_helper = ((MSComctlLib.IProgressBarEvents_SinkHelper)(m_aEventSinkHelpers[i]));
+                        m_ConnectionPoint.Unadvise(tmp_helper.m_dwCookie);
+                    }
+                    Marshal.ReleaseComObject(m_ConnectionPoint);
+                    m_ConnectionPoint = null;
+                    m_aEventSinkHelpers = null;
+                }
+            }
             GC.SuppressFinalize(this);
         }
     }
