@@ -20,7 +20,7 @@ namespace NorviTix
 
     /// <summary>
     /// C# cannot let the add_/remove_ methods stand for the interface's event accessors, so each
-    /// event hands on to them here; Finalize is the clean-up that Dispose calls.
+    /// event hands on to them here.
     /// </summary>
     internal sealed partial class _DNCTWavRecordEvents_EventProvider
     {
@@ -35,32 +35,5 @@ namespace NorviTix
         event _DNCTWavRecordEvents_AccuStopEventHandler _DNCTWavRecordEvents_Event.AccuStop { add { add_AccuStop(value); } remove { remove_AccuStop(value); } }
         event _DNCTWavRecordEvents_LevelPlayEventHandler _DNCTWavRecordEvents_Event.LevelPlay { add { add_LevelPlay(value); } remove { remove_LevelPlay(value); } }
         event _DNCTWavRecordEvents_LevelRecordEventHandler _DNCTWavRecordEvents_Event.LevelRecord { add { add_LevelRecord(value); } remove { remove_LevelRecord(value); } }
-
-        /// <summary>
-        /// Detaches every sink still advised on the connection point.
-        /// </summary>
-        private new void Finalize()
-        {
-            System.Threading.Monitor.Enter(this);
-            try
-            {
-                if (m_ConnectionPoint != null && m_aEventSinkHelpers != null)
-                {
-                    foreach (_DNCTWavRecordEvents_SinkHelper helper in m_aEventSinkHelpers)
-                    {
-                        m_ConnectionPoint.Unadvise(helper.m_dwCookie);
-                    }
-                }
-                m_aEventSinkHelpers = null;
-                m_ConnectionPoint = null;
-            }
-            catch (System.Exception)
-            {
-            }
-            finally
-            {
-                System.Threading.Monitor.Exit(this);
-            }
-        }
     }
 }

@@ -718,12 +718,29 @@ namespace NorviTix
 			return;
 		}
 		/// <summary>
-		/// Runs the finalizer's cleanup now, then suppresses the finalizer so the cleanup does not
-		/// run a second time at collection.
+		/// Detaches every sink and releases the connection point now, then suppresses the finalizer
+		/// so the cleanup does not run a second time at collection.
 		/// </summary>
 		public void Dispose()
 		{
-			 Finalize();
+			 Monitor.Enter(this);
+			 try
+			 {
+				 if (m_ConnectionPoint != null)
+				 {
+					 foreach (_DNCTWavRecordEvents_SinkHelper helper in m_aEventSinkHelpers)
+					 {
+						 m_ConnectionPoint.Unadvise( helper.m_dwCookie);
+					 }
+					 Marshal.ReleaseComObject( m_ConnectionPoint);
+					 m_ConnectionPoint = null;
+					 m_aEventSinkHelpers = null;
+				 }
+			 }
+			 finally
+			 {
+				 Monitor.Exit(this);
+			 }
 			 GC.SuppressFinalize(this);
 		}
 	}
