@@ -1069,9 +1069,26 @@ namespace MSComctlLib
 		}
 		public void Dispose()
 		{
-			// SuppressFinalize comes after this call, so the runtime does not finalize the object
-			// once Dispose has run.
-			Finalize();
+			// Unadvises every sink and releases the connection point now; SuppressFinalize then keeps
+			// the runtime from finalizing the object once Dispose has run.
+			global::System.Threading.Monitor.Enter(this);
+			try
+			{
+				if (m_ConnectionPoint != null)
+				{
+					foreach (IStatusBarEvents_SinkHelper oSink in m_aEventSinkHelpers)
+					{
+						m_ConnectionPoint.Unadvise(oSink.m_dwCookie);
+					}
+					global::System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+					m_ConnectionPoint = null;
+					m_aEventSinkHelpers = null;
+				}
+			}
+			finally
+			{
+				global::System.Threading.Monitor.Exit(this);
+			}
 			global::System.GC.SuppressFinalize(this);
 		}
 	}
