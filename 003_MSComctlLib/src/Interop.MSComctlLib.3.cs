@@ -55,7 +55,7 @@ namespace MSComctlLib {
             // Asks the container for the connection point with this interface ID. A container that
             // doesn't expose it fails the call with a COMException.
             m_ConnectionPointContainer.FindConnectionPoint(ref g, out tmp);
-            m_ConnectionPoint = ((IConnectionPoint)(tmp));
+            m_ConnectionPoint = tmp;
             // The helper list is created only here, so it stays null until Init has run.
             m_aEventSinkHelpers = new ArrayList();
         }

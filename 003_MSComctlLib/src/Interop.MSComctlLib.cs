@@ -213,7 +213,7 @@ namespace MSComctlLib
 			// exception. The list is then not created and m_ConnectionPoint stays null, so the
 			// next add retries Init.
 			m_ConnectionPointContainer.FindConnectionPoint(ref g_IID, out pCP);
-			m_ConnectionPoint = (global::System.Runtime.InteropServices.ComTypes.IConnectionPoint) pCP;
+			m_ConnectionPoint = pCP;
 			// Created only after the connection point is found, so a non-null list always comes
 			// with a non-null connection point.
 			m_aEventSinkHelpers = new global::System.Collections.ArrayList();

@@ -31,7 +31,7 @@ namespace NorviTix
 			byte[] guidBytes = new byte[] { 165, 14, 202, 115, 180, 212, 211, 17, 158, 118, 0, 192, 223, 129, 34, 185 };
 			eventsGuid = new Guid( guidBytes);
 			m_ConnectionPointContainer.FindConnectionPoint( ref eventsGuid, out tempConnectionPoint);
-			m_ConnectionPoint = (IConnectionPoint) tempConnectionPoint;
+			m_ConnectionPoint = tempConnectionPoint;
 			// Starts a fresh list, because the last removal set the old one to null.
 			m_aEventSinkHelpers = new ArrayList();
 		}

@@ -50,7 +50,7 @@ namespace ValraVex
             guidBytes[15] = 0x15;
             riid = new Guid(guidBytes);
             this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pCP);
-            this.m_ConnectionPoint = (IConnectionPoint) pCP;
+            this.m_ConnectionPoint = pCP;
             // Each Init starts a new, empty subscription list.
             this.m_aEventSinkHelpers = new ArrayList();
         }
