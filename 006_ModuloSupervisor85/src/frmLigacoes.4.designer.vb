@@ -1,4 +1,0 @@
-Partial Class frmLigacoes
-    Inherits System.Windows.Forms.Form
-
-End Class
