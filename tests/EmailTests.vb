@@ -2,7 +2,7 @@ Imports Xunit
 Imports Microsoft.Win32
 
 ''' <summary>
-''' The e-mail sender (008) through modEmails, Module1 and its form, against the SMTP stand-in on
+''' The e-mail sender (008) through modEmails, modRegistro and its form, against the SMTP stand-in on
 ''' loopback (port 25, as the code sends).
 ''' </summary>
 Public Class EmailTests
@@ -66,10 +66,10 @@ Public Class EmailTests
         formulario.txtSenha.Text = "segredo"
         formulario.txtSSMTP.Text = "localhost"
         Chama(formulario, "cmdSalvar_Click", Nothing, EventArgs.Empty)
-        Assert.Equal("localhost", SupervisorEmail.Module1.fnRegValue(RegistryHive.LocalMachine, chave, "SSMTPEmail"))
-        Assert.Equal("supervisor@example.com", SupervisorEmail.Module1.fnRegValue(RegistryHive.LocalMachine, chave, "ContaEmail"))
+        Assert.Equal("localhost", SupervisorEmail.modRegistro.fnRegValue(RegistryHive.LocalMachine, chave, "SSMTPEmail"))
+        Assert.Equal("supervisor@example.com", SupervisorEmail.modRegistro.fnRegValue(RegistryHive.LocalMachine, chave, "ContaEmail"))
         Dim erro As String = ""
-        Assert.Null(SupervisorEmail.Module1.fnRegValue(RegistryHive.LocalMachine, chave, "NaoExiste", erro))
+        Assert.Null(SupervisorEmail.modRegistro.fnRegValue(RegistryHive.LocalMachine, chave, "NaoExiste", erro))
         Assert.Equal("No value found for requested registry key", erro)
         formulario.Dispose()
     End Sub
@@ -110,8 +110,8 @@ Public Class EmailTests
     <Fact>
     Public Sub Programa_ComArquivosEnviaESemArquivosAvisaESai()
         Dim chave As String = "SOFTWARE\LANSARO\SupervisorEmailConfigs\"
-        SupervisorEmail.Module1.fnWriteToRegistry(RegistryHive.LocalMachine, chave, "ContaEmail", "supervisor@example.com")
-        SupervisorEmail.Module1.fnWriteToRegistry(RegistryHive.LocalMachine, chave, "SSMTPEmail", "127.0.0.1")
+        SupervisorEmail.modRegistro.fnWriteToRegistry(RegistryHive.LocalMachine, chave, "ContaEmail", "supervisor@example.com")
+        SupervisorEmail.modRegistro.fnWriteToRegistry(RegistryHive.LocalMachine, chave, "SSMTPEmail", "127.0.0.1")
         Dim wav As String = IO.Path.Combine(banco.Pasta, "ligacao.wav")
         Dim mp3 As String = IO.Path.Combine(banco.Pasta, "gravacao.mp3")
         CriaWav(wav, 0.5)

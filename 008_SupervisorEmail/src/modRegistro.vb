@@ -1,5 +1,5 @@
 Imports Microsoft.Win32
-Module Module1
+Module modRegistro
     ''' <summary>
     ''' Opens the subkey writable, creating it when absent, then sets the value; any exception gives
     ''' False instead of propagating.
