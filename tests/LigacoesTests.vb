@@ -10,6 +10,7 @@ Public Class LigacoesTests
 
     Private ReadOnly banco As New BancoDeTeste()
     Private ReadOnly dia As String = Now.ToString("yyyy_MM_dd")
+    Private ReadOnly hoje As String = Now.ToString("yyyyMMdd")
     Private ReadOnly lista As frmLigacoes
 
     Public Sub New()
@@ -43,9 +44,9 @@ Public Class LigacoesTests
 
     <Fact>
     Public Sub Importar_GravacoesDaPastaViramLigacoesDaLista()
-        Gravacao("000120261215093000TXE201B1133224455.wav", 2)
-        Gravacao("000220261215101500RXEN2NB1144556677D61.wav")
-        Gravacao("003_20261215_113000_RO_B11987654321_D3725_S.wav")
+        Gravacao("0001" & hoje & "093000TXE201B1133224455.wav", 2)
+        Gravacao("0002" & hoje & "101500RXEN2NB1144556677D61.wav")
+        Gravacao("003_" & hoje & "_113000_RO_B11987654321_D3725_S.wav")
         IO.File.WriteAllText(IO.Path.Combine(banco.Pasta, dia, "leia-me.txt"), "")
         lista.Show()
         Assert.Empty(Pesquisa())
@@ -53,10 +54,10 @@ Public Class LigacoesTests
         Assert.Equal(3, lista.fnImportaDiretorio(banco.Pasta))
         Assert.Equal(0, lista.fnImportaDiretorio(banco.Pasta))
         Assert.Equal(3, Pesquisa().Count)
-        Assert.Equal({dia & "\000120261215093000TXE201B1133224455.wav", "originada", "1133224455", "201", "2"},
+        Assert.Equal({dia & "\0001" & hoje & "093000TXE201B1133224455.wav", "originada", "1133224455", "201", "2"},
                      banco.Consulta("select arquivo || '|' || tipo || '|' || telefone || '|' || ramal || '|' || duracao from ligacoes where pa_atendimento = 1").Single().ToString().Split("|"c))
         Assert.Equal("recebida|1144556677|020|61", banco.Consulta("select tipo || '|' || telefone || '|' || ramal || '|' || duracao from ligacoes where pa_atendimento = 2").Single())
-        Assert.Equal("recebida|11987654321|3725|2026-12-15", banco.Consulta("select tipo || '|' || telefone || '|' || duracao || '|' || substr(data_lig, 1, 10) from ligacoes where pa_atendimento = 3").Single())
+        Assert.Equal("recebida|11987654321|3725|" & Now.ToString("yyyy-MM-dd"), banco.Consulta("select tipo || '|' || telefone || '|' || duracao || '|' || substr(data_lig, 1, 10) from ligacoes where pa_atendimento = 3").Single())
     End Sub
 
     <Fact>
@@ -134,9 +135,9 @@ Public Class LigacoesTests
 
     <Fact>
     Public Sub Tocar_TocaMarcaComoOuvidaEAvancaEVolta()
-        Gravacao("000120261215093000TXE201B1133224455.wav", 0.5)
-        Gravacao("000220261215101500TXE202B1144556677.wav", 0.5)
-        Gravacao("000320261215111500TXE203B1155667788.wav", 0.5)
+        Gravacao("0001" & hoje & "093000TXE201B1133224455.wav", 0.5)
+        Gravacao("0002" & hoje & "101500TXE202B1144556677.wav", 0.5)
+        Gravacao("0003" & hoje & "111500TXE203B1155667788.wav", 0.5)
         lista.Show()
         lista.fnImportaDiretorio(banco.Pasta)
         Pesquisa()
@@ -178,6 +179,7 @@ Public Class LigacoesMenuTests
 
     Private ReadOnly banco As New BancoDeTeste()
     Private ReadOnly lista As frmLigacoes
+    Private ReadOnly hoje As String = Now.ToString("yyyyMMdd")
 
     Public Sub New()
         banco.Executa("insert into usuarios (usuario, excluir_ligacoes, baixar_ligacoes) values ('admin', True, True), ('ana', False, False)")
@@ -185,8 +187,8 @@ Public Class LigacoesMenuTests
         Preferencias = New xconfig()
         totalCanais = 4
         Dim dia As String = Now.ToString("yyyy_MM_dd")
-        CriaWav(IO.Path.Combine(banco.Pasta, dia, "000120261215093000TXE201B1133224455.wav"), 2)
-        CriaWav(IO.Path.Combine(banco.Pasta, dia, "000220261215101500RXE202B1144556677.wav"), 1)
+        CriaWav(IO.Path.Combine(banco.Pasta, dia, "0001" & hoje & "093000TXE201B1133224455.wav"), 2)
+        CriaWav(IO.Path.Combine(banco.Pasta, dia, "0002" & hoje & "101500RXE202B1144556677.wav"), 1)
         ' The programs the list starts are looked for in the program's folder, the test host's here.
         For Each programa As String In programas
             IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, programa), IO.Path.Combine(Application.StartupPath, programa), True)
@@ -319,8 +321,8 @@ Public Class LigacoesMenuTests
         lista.DataGridView1.SelectAll()
         RespondeDialogos(Sub() Chama(lista, "GravarEmCDOuDVDToolStripMenuItem_Click", Nothing, EventArgs.Empty))
         Dim registro As String = IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "acmi.log"))
-        Assert.Contains("ok      " & banco.Pasta & "/" & Now.ToString("yyyy_MM_dd") & "/000120261215093000TXE201B1133224455.wav", registro)
-        Assert.Contains("000220261215101500RXE202B1144556677.wav", registro)
+        Assert.Contains("ok      " & banco.Pasta & "/" & Now.ToString("yyyy_MM_dd") & "/0001" & hoje & "093000TXE201B1133224455.wav", registro)
+        Assert.Contains("0002" & hoje & "101500RXE202B1144556677.wav", registro)
     End Sub
 
     <Fact>
@@ -427,7 +429,7 @@ Public Class LigacoesMenuTests
         Preferencias.UsarPlayerDoWindows = True
         NaPastaDoPrograma(Sub() Chama(lista, "BtnPlay_Click", Nothing, EventArgs.Empty))
         Assert.True(Espera(Function() IO.File.Exists(IO.Path.Combine(Application.StartupPath, "wmplayer.log")), 5))
-        Assert.Contains("000220261215101500RXE202B1144556677.wav (encontrado)", IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "wmplayer.log")))
+        Assert.Contains("0002" & hoje & "101500RXE202B1144556677.wav (encontrado)", IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "wmplayer.log")))
     End Sub
 
     <Fact>
