@@ -372,7 +372,7 @@ Public Class LigacoesMenuTests
         lista.chkMedia.Checked = True
         Chama(lista, "cmdPesquisar_Click", Nothing, EventArgs.Empty)
         Dim linhas As List(Of String) = lista.DataGridView2.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.Value)))).ToList()
-        Assert.Equal({Now.AddDays(-1).ToString("dd/MM/yyyy") & "|0|00:00:00|00:00:00", Now.ToString("dd/MM/yyyy") & "|2|00:00:03|00:00:01", "|||", "Total|2|00:00:03|00:00:01"}, linhas)
+        Assert.Equal({Now.AddDays(-1).ToString("dd/MM/yyyy") & "|0|00:00:00|00:00:00", Now.ToString("dd/MM/yyyy") & "|2|00:00:03|00:00:02", "|||", "Total|2|00:00:03|00:00:02"}, linhas)
 
         Dim pdf As String = IO.Path.Combine(banco.Pasta, "resumo.pdf")
         RespondeDialogos(Sub() Chama(lista, "MenuContextoMediaArquivoPdf_Click", Nothing, EventArgs.Empty), pdf)

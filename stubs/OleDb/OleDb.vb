@@ -355,6 +355,8 @@ Namespace Global.System.Data.OleDb
                     texto = comandos.ToString()
                 End If
             End If
+            ' Access divides as floating point, SQLite truncates integers: 3 / 2 is 1.5 in both.
+            texto = Text.RegularExpressions.Regex.Replace(texto, "('[^']*'|#[^#]*#)|/", Function(m) If(m.Groups(1).Success, m.Value, "*1.0/"))
             Return texto
         End Function
 
