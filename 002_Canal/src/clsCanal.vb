@@ -71,6 +71,7 @@ Public Class clsCanal
         ' The current name is offered as the default, and the old name is raised with the new
         ' one so the parent can match the change.
         Dim NovoNome As String = InputBox("Digite um novo nome para o canal", "Nomear canal", NomeCanal.Text)
+        If NovoNome = "" Then Exit Sub
 
         fnAlteraNomeCanal(NovoNome)
 
@@ -110,6 +111,7 @@ Public Class clsCanal
 
     Public Function fnAlertaCanal(ByVal cor As Long) As Boolean
 
+        conta = 0
         tmrAlerta.Enabled = True
 
     End Function
