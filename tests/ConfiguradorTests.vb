@@ -80,6 +80,11 @@ Public Class ConfiguradorTests
         Dim dialogos As List(Of String) = RespondeDialogos(Sub() Chama(configurador, "cmdAplicar_Click", Nothing, EventArgs.Empty))
         Assert.Contains(dialogos, Function(d) d.Contains("o serviço de gravação não reiniciou"))
         Assert.True(IO.File.Exists(ini))
+        Assert.True(configurador.cmdAplicar.Enabled)
+
+        configurador.txtRamal.Text = ""
+        dialogos = RespondeDialogos(Sub() Chama(configurador, "cmdAplicar_Click", Nothing, EventArgs.Empty))
+        Assert.Contains(dialogos, Function(d) d.Contains("Informe valores numéricos para ramal e canal."))
     End Sub
 
     <Fact>

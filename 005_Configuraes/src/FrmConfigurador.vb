@@ -178,8 +178,14 @@ Public Class frmConfigurador
 
         formato = ddlFormato.Text
         diretorio = txtDiretorio.Text
-        ramal = txtRamal.Text
-        canal = txtCanal.Text
+        Dim ramalInformado As Integer
+        Dim canalInformado As Integer
+        If Not Integer.TryParse(txtRamal.Text, ramalInformado) OrElse Not Integer.TryParse(txtCanal.Text, canalInformado) Then
+            MsgBox("Informe valores numéricos para ramal e canal.", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        ramal = ramalInformado
+        canal = canalInformado
         Porta = ddlPortas.Text
 
         'Para criar as configurações basta apenar gravar, 
@@ -245,7 +251,7 @@ Public Class frmConfigurador
     Public Sub ReiniciaServiçoDeGravação()
         Try
 
-            Dim ctl As New System.ServiceProcess.ServiceController("LansaroServiçoGravadorID")
+            Using ctl As New System.ServiceProcess.ServiceController("LansaroServiçoGravadorID")
 
             cmdAplicar.Enabled = False
             Me.Cursor = Cursors.WaitCursor
@@ -261,8 +267,10 @@ Public Class frmConfigurador
 
             Me.Cursor = Cursors.Default
             cmdAplicar.Enabled = True
+            End Using
         Catch
             Me.Cursor = Cursors.Default
+            cmdAplicar.Enabled = True
             MsgBox("As configurações foram salvas, mas o serviço de gravação não reiniciou, para efetivar as configurações " & _
                    "reinicie manualmente o serviço de gravação no 'Gerenciador de tarefas do windows' ou execute este " & _
                    "configurador como administrador.", _

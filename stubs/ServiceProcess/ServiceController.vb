@@ -6,6 +6,7 @@
 Namespace Global.System.ServiceProcess
 
     Public Class ServiceController
+        Implements IDisposable
 
         Private Const Programa As String = "LansaroGravadorID.exe"
         Private estado As ServiceControllerStatus = ServiceControllerStatus.Running
@@ -48,6 +49,9 @@ Namespace Global.System.ServiceProcess
             While estado <> desiredStatus
                 Threading.Thread.Sleep(50)
             End While
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
 
     End Class
