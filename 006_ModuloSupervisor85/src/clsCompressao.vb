@@ -23,6 +23,7 @@ Public Class clsCompressao
                 Shell.WaitForExit(10000)
                 Shell.Close()
                 Shell = Nothing
+                Return True
 
             End If
 
