@@ -13,6 +13,7 @@ Public Class clsDiretorio
 
         Dim lstLigacoes As New List(Of clsLigacao)
         Dim showDir As New System.IO.DirectoryInfo(diretorio)
+        If Not showDir.Exists Then Return lstLigacoes
         Dim lstFiles As System.IO.FileInfo() = showDir.GetFiles(filtro)
 
         For Each fil As System.IO.FileInfo In lstFiles
@@ -27,7 +28,7 @@ Public Class clsDiretorio
                         'Adiciona a result
                         lstLigacoes.Add(ligacao)
                     End If
-                Else
+                ElseIf ligacao IsNot Nothing Then
                     lstLigacoes.Add(ligacao)
                 End If
                 ligacao = Nothing
