@@ -56,7 +56,7 @@ Public Class clsGerenciaCanais
     Public Function fnExecSqlReader(ByVal cmdSql As String, ByVal conexao As String) As Boolean
 
         Dim Comando As New System.Data.OleDb.OleDbCommand
-        Dim cn As OleDb.OleDbConnection
+        Dim cn As OleDb.OleDbConnection = Nothing
 
         Try
 
@@ -76,6 +76,7 @@ Public Class clsGerenciaCanais
             System.GC.Collect()
             Return True
         Catch
+            If cn IsNot Nothing Then cn.Dispose()
             Return False
         End Try
 
