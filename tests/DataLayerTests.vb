@@ -130,6 +130,7 @@ Public Class DataLayerTests
         Assert.Equal("201", v2.Ramal)
         Assert.Equal("1133224455", v2.Bina)
         Assert.Equal("00:00:00", v2.Duração)
+        Assert.Equal("Não atendida", diretorio.fnObtemLigacao("\g\000220260305090000RXEN201B1133224455.wav").Tipo)
 
         Dim v3 As clsLigacao = diretorio.fnObtemLigacao("\g\001220260305090000RXEN2NB1133D125.wav")
         Assert.Equal("12", v3.Canal)

@@ -8,11 +8,11 @@ Public Class clsLigacaoProcV2
         If arquivo Like "*TX*" Then
             Return "Originada"
 
-        ElseIf arquivo Like "*RX*" Then
-            Return "Recebida"
-
         ElseIf arquivo Like "*RXEN*" Then
             Return "Não atendida"
+
+        ElseIf arquivo Like "*RX*" Then
+            Return "Recebida"
         Else
             Return "Recebida"
         End If
@@ -146,7 +146,7 @@ Public Class clsLigacaoProcV2
 
         Dim Duracao As String = "00:00:00"
 
-        Dim player As WMPLib.WindowsMediaPlayer
+        Dim player As WMPLib.WindowsMediaPlayer = Nothing
 
         Try
 
@@ -177,13 +177,18 @@ Public Class clsLigacaoProcV2
         Catch
 
             Return Duracao
+        Finally
+            If player IsNot Nothing Then
+                player.close()
+            End If
         End Try
 
 
     End Function
     Public Shared Function GetWavFileTimeSpan(ByVal fileName As String) As TimeSpan
-        Dim wavreader As New NAudio.Wave.WaveFileReader(fileName)
-        Return wavreader.TotalTime
+        Using wavreader As New NAudio.Wave.WaveFileReader(fileName)
+            Return wavreader.TotalTime
+        End Using
     End Function
 
 End Class
