@@ -134,7 +134,7 @@ Public Class DataLayerTests
 
         Dim v3 As clsLigacao = diretorio.fnObtemLigacao("\g\001220260305090000RXEN2NB1133D125.wav")
         Assert.Equal("12", v3.Canal)
-        Assert.Equal("Recebida", v3.Tipo)
+        Assert.Equal("Não atendida", v3.Tipo)
         Assert.Equal("1133", v3.Bina)
         Assert.Equal("020", v3.Ramal)
         Assert.Equal("00:02:05", v3.Duração)

@@ -56,7 +56,7 @@ Public Class LigacoesTests
         Assert.Equal(3, Pesquisa().Count)
         Assert.Equal({dia & "\0001" & hoje & "093000TXE201B1133224455.wav", "originada", "1133224455", "201", "2"},
                      banco.Consulta("select arquivo || '|' || tipo || '|' || telefone || '|' || ramal || '|' || duracao from ligacoes where pa_atendimento = 1").Single().ToString().Split("|"c))
-        Assert.Equal("recebida|1144556677|020|61", banco.Consulta("select tipo || '|' || telefone || '|' || ramal || '|' || duracao from ligacoes where pa_atendimento = 2").Single())
+        Assert.Equal("nao_atendida|1144556677|020|61", banco.Consulta("select tipo || '|' || telefone || '|' || ramal || '|' || duracao from ligacoes where pa_atendimento = 2").Single())
         Assert.Equal("recebida|11987654321|3725|" & Now.ToString("yyyy-MM-dd"), banco.Consulta("select tipo || '|' || telefone || '|' || duracao || '|' || substr(data_lig, 1, 10) from ligacoes where pa_atendimento = 3").Single())
     End Sub
 

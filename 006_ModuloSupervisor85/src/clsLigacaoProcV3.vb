@@ -7,7 +7,7 @@ Public Class clsLigacaoProcV3
         If arquivo Like "*TX*" Then
             Return "Originada"
 
-        ElseIf arquivo Like "*RX*" Then
+        ElseIf arquivo Like "*RX*" AndAlso Not arquivo Like "*RXEN*" Then
             Return "Recebida"
 
         ElseIf arquivo Like "*RXEN*" Then
