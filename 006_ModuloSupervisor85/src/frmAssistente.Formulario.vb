@@ -204,7 +204,7 @@ Partial Public Class frmAssistente
                     Wizard1.NextEnabled = True
                 End If
             Else
-                Wizard1.Enabled = True
+                Wizard1.NextEnabled = True
             End If
         End If
 
