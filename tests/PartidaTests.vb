@@ -75,7 +75,7 @@ Public Class PartidaTests
         assistente.txtLogin.Text = "ana"
         assistente.txtSenha.Text = "123"
         assistente.txtNome.Text = "Ana Souza"
-        RespondeDialogos(Sub() Chama(assistente, "cmdGravar_Click", Nothing, EventArgs.Empty))
+        Assert.Contains(RespondeDialogos(Sub() Chama(assistente, "cmdGravar_Click", Nothing, EventArgs.Empty)), Function(d) d.Contains("Registro gravado com sucesso!."))
         Assert.Equal(fnPegaValorHash("123"), banco.Consulta("select senha from usuarios where usuario = 'ana'").Single())
 
         Assert.False(fnVerificaPermissaoUsuario("baixar_ligacoes", "ana"))

@@ -12,9 +12,9 @@ Partial Public Class frmAssistente
         End Select
         Dim qtdLinhas As Long = 0
         If txtArquivoDeDados.Text <> "" Then
-            ' The path must contain a backslash. The audio folder is everything before the last
-            ' one, so "C:\dados\gravador.mdb" gives "C:\dados".
-            DiretorioAudio = txtArquivoDeDados.Text.Substring(0, txtArquivoDeDados.Text.LastIndexOf("\"))
+            ' The audio folder is everything before the last backslash, or empty when there is
+            ' none, so "C:\dados\gravador.mdb" gives "C:\dados".
+            DiretorioAudio = txtArquivoDeDados.Text.Substring(0, Math.Max(0, txtArquivoDeDados.Text.LastIndexOf("\")))
             ArquivoDeDados = txtArquivoDeDados.Text
             ' This check is case-sensitive and picks Jet for any path containing ".mdb". Every
             ' other path is treated as SQL Server Express on SqlServerName.
@@ -84,8 +84,8 @@ Partial Public Class frmAssistente
 
     Public Function fnPasso5() As Boolean
         ' DoEvents between steps keeps the wizard repainting. sbProcessaBanco runs first so old
-        ' tables are repaired before new tables are added. Any failure silently stops the
-        ' remaining steps.
+        ' tables are repaired before new tables are added. Any failure stops the remaining
+        ' steps, is reported, and sends the wizard back a page.
         Try
             Application.DoEvents()
             sbProcessaBanco()
@@ -102,7 +102,9 @@ Partial Public Class frmAssistente
                     Wizard1.BackText = "< Anterior"
                 Case "us-EN"
             End Select
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Erro")
+            Wizard1.Back()
         End Try
     End Function
 
@@ -135,9 +137,10 @@ Partial Public Class frmAssistente
     ''' dsUsuario and daUsuario.
     ''' </summary>
     Public Function fnCarregaDDLUsuarios()
+        Dim Conecx As OleDb.OleDbConnection = Nothing
         Try
             Dim sql As String = "Select usuario,id from usuarios order by usuario asc"
-            Dim Conecx As New OleDb.OleDbConnection(ConexaoGeral)
+            Conecx = New OleDb.OleDbConnection(ConexaoGeral)
             Conecx.Open()
             dsUsuario = New DataSet
             daUsuario = New OleDb.OleDbDataAdapter(sql, Conecx)
@@ -152,6 +155,8 @@ Partial Public Class frmAssistente
 
             Conecx.Close()
         Catch
+        Finally
+            If Conecx IsNot Nothing Then Conecx.Close()
         End Try
     End Function
 
@@ -178,8 +183,9 @@ Partial Public Class frmAssistente
 
 
     Public Function fnPegaUsuariosGrid()
+        Dim Conecx As OleDb.OleDbConnection = Nothing
         Try
-            Dim Conecx As New OleDb.OleDbConnection(ConexaoGeral)
+            Conecx = New OleDb.OleDbConnection(ConexaoGeral)
             Conecx.Open()
             dsUsuario = New DataSet
 
@@ -204,6 +210,8 @@ Partial Public Class frmAssistente
             ' If the user list cannot be loaded, the error is logged and the users page is
             ' skipped.
             Wizard1.Next()
+        Finally
+            If Conecx IsNot Nothing Then Conecx.Close()
         End Try
     End Function
 
@@ -238,8 +246,8 @@ Partial Public Class frmAssistente
                         ' only query with the "Descrição", "Login" and "Senha" aliases.
                         ' fnCarregaDDLUsuarios and fnCarregaDDLLoginUsuarios replace dsUsuario
                         ' with a table that has only usuario and id. defRegistroAtual is the
-                        ' grid's current row index, used directly as the table row index.
-                        nRegistro = dsUsuario.Tables("usuarios").Rows(defRegistroAtual)
+                        ' grid's current row index, read through the default view the grid shows.
+                        nRegistro = dsUsuario.Tables("usuarios").DefaultView(defRegistroAtual).Row
                         nRegistro.BeginEdit()
                         nRegistro.Item("Descrição") = txtNome.Text
                         nRegistro.Item("Login") = txtLogin.Text
@@ -265,6 +273,8 @@ Partial Public Class frmAssistente
                     Catch ex As Exception
                         Me.Cursor = Cursors.Default
                         fnSalvaLog(vbNewLine & " ->" & ex.Message & vbNewLine & "   [" & ex.StackTrace & "]", Application.StartupPath & "\Supervisor.log", True, True, "Supervisor85")
+                        MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Erro")
+                        Exit Sub
                     End Try
 
                     cmdGravar.Enabled = False
@@ -297,7 +307,6 @@ Partial Public Class frmAssistente
                             Exit Sub
                         End Try
 
-                        defNovoRegistro = False
                         Me.Cursor = Cursors.Default
                     End If
                 End If
@@ -307,6 +316,8 @@ Partial Public Class frmAssistente
                     DataGridView1.Enabled = True
                 Else
                     MsgBox("Registro gravado com sucesso!.", MsgBoxStyle.Information, Me.Text)
+                    defNovoRegistro = False
+                    DataGridView1.Enabled = True
                 End If
                 cmdNovo.Enabled = True
 
@@ -322,13 +333,14 @@ Partial Public Class frmAssistente
     ''' </summary>
     Public Function fnVerificaSeUsuarioJaExiste(ByVal usuario As String) As Boolean
         Dim conecx As New OleDb.OleDbConnection
+        Dim reader As OleDb.OleDbDataReader = Nothing
         Try
             conecx.ConnectionString = ConexaoGeral
             conecx.Open()
             Dim cmd As New OleDb.OleDbCommand("select id FROM usuarios WHERE usuario=?", conecx)
             cmd.Parameters.AddWithValue("?", usuario)
 
-            Dim reader As OleDb.OleDbDataReader = cmd.ExecuteReader()
+            reader = cmd.ExecuteReader()
             If reader.Read() Then
                 fnVerificaSeUsuarioJaExiste = True
             Else
@@ -339,6 +351,9 @@ Partial Public Class frmAssistente
             conecx.Close()
         Catch ex As Exception
             fnSalvaLog(vbNewLine & " ->" & ex.Message & vbNewLine & "   [" & ex.StackTrace & "]", Application.StartupPath & "\Supervisor.log", True, True, "Supervisor85")
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            conecx.Close()
         End Try
     End Function
 
@@ -442,7 +457,7 @@ Partial Public Class frmAssistente
         ' The sac.exe import runs whether or not the SQL script succeeded.
         If File.Exists(Application.StartupPath & "\serverConfig.out") Then
             Try
-                Process.Start(Environment.GetEnvironmentVariable("PROGRAMFILES") & "\Microsoft SQL Server\90\Shared\sac.exe", " in " & Application.StartupPath & "\serverConfig.out -F -N").WaitForExit()
+                Process.Start(Environment.GetEnvironmentVariable("PROGRAMFILES") & "\Microsoft SQL Server\90\Shared\sac.exe", " in """ & Application.StartupPath & "\serverConfig.out"" -F -N").WaitForExit()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Erro")
 
@@ -467,16 +482,18 @@ Partial Public Class frmAssistente
             ' Doubles single quotes so the path stays valid inside T-SQL string literals. For
             ' example, D:\a'b becomes D:\a''b.
             caminhoDB = caminhoDB.Replace("'", "''")
-            Dim defScript As String = fnGetFileContents(localDoScript)
+            If Not File.Exists(localDoScript & ".orig") Then
+                File.Copy(localDoScript, localDoScript & ".orig")
+            End If
+            Dim defScript As String = fnGetFileContents(localDoScript & ".orig")
 
             ' Binary compare makes this case-sensitive, so only the exact placeholder paths are
-            ' replaced. The script is saved over itself, so after one run the placeholders are
-            ' gone and a later run with another folder finds nothing to replace.
+            ' replaced. The placeholders are read from a saved copy of the original script, so a
+            ' later run with another folder still finds them.
             defScript = Replace(defScript, "d:\lansaro\lansaro.mdf", caminhoDB & "\lansaro.mdf", 1, -1, CompareMethod.Binary)
             defScript = Replace(defScript, "d:\lansaro\lansaro_log.ldf", caminhoDB & "\lansaro_log.ldf", 1, -1, CompareMethod.Binary)
 
-            fnSalvaArquivo(defScript, localDoScript)
-            fnAlteraScript = True
+            fnAlteraScript = fnSalvaArquivo(defScript, localDoScript)
         Catch ex As Exception
             fnAlteraScript = False
         End Try
