@@ -22,12 +22,13 @@ Partial Public Class frmAssistente
         Dim strSql As String
         Dim drPas As OleDbDataReader
         Dim cdPas As New OleDbCommand
+        Dim conexao As OleDbConnection = Nothing
         Try
-            Dim conexao As New OleDbConnection(modDefinicoes.ConexaoGeral)
+            conexao = New OleDbConnection(modDefinicoes.ConexaoGeral)
             conexao.Open()
             cdPas.Connection = conexao
             cdPas.CommandText = "Select count (*) from pas"
-            drPas = cdPas.ExecuteReader()
+            drPas = cdPas.ExecuteReader(CommandBehavior.CloseConnection)
 
             Do While drPas.Read
                 ' The current channel count decides what is inserted. With none, channels 1 to N
@@ -54,6 +55,7 @@ Partial Public Class frmAssistente
             Loop
             drPas.Close()
         Catch
+            Try : conexao.Close() : Catch : End Try
         End Try
     End Function
 
@@ -138,7 +140,7 @@ Partial Public Class frmAssistente
             ' method keeps going.
             strSQL = "ALTER TABLE tbAcRamal add column telefone TEXT (20);"
             cd.CommandText = strSQL
-            dr = cd.ExecuteReader(CommandBehavior.CloseConnection)
+            dr = cd.ExecuteReader()
             dr.Close()
         Catch ex As Exception
         End Try
@@ -171,6 +173,7 @@ Partial Public Class frmAssistente
             ' If ramal already exists, the ALTER throws and the error is ignored.
             cd.CommandText = "Alter table ligacoes add column ramal varchar(30);"
             dr = cd.ExecuteReader(CommandBehavior.CloseConnection)
+            dr.Close()
 
         Catch ex As Exception
 
@@ -185,8 +188,9 @@ Partial Public Class frmAssistente
         Debug.Print("sbAlteraTabelaUsuarios")
         Dim dr As OleDbDataReader
         Dim cd As OleDbCommand
+        Dim conexao As OleDbConnection = Nothing
         Try
-            Dim conexao As New OleDbConnection(modDefinicoes.ConexaoGeral)
+            conexao = New OleDbConnection(modDefinicoes.ConexaoGeral)
             conexao.Open()
 
             cd = New OleDbCommand
@@ -212,8 +216,8 @@ Partial Public Class frmAssistente
 
         Catch ex As Exception
             modDbFunctions.fnSalvaLog(vbCrLf & " ->" & ex.Message & vbCrLf & "   [" & ex.StackTrace & "]", Application.StartupPath & "\Supervisor.log", True, True, "Supervisor85")
-            ' The conexao declared inside Try is out of scope here, so this names the form field.
-            ' The inner Try absorbs the error when that field is Nothing.
+            ' This closes the local conexao declared before Try.
+            ' The inner Try absorbs the error when it is Nothing.
             Try : conexao.Close() : Catch : End Try
         End Try
 
@@ -230,14 +234,16 @@ Partial Public Class frmAssistente
             ' column exists.
             cdUpdate.CommandText = "update usuarios set baixar_ligacoes = true where usuarios.usuario='admin'"
             drUpdate = cdUpdate.ExecuteReader(CommandBehavior.CloseConnection)
+            drUpdate.Close()
         Catch ex As Exception
         End Try
 
     End Function
 
     Function fnResetaSenhaAdminMD5SHA1() As Boolean
+        Dim conexao As OleDbConnection = Nothing
         Try
-            Dim conexao As New OleDbConnection(modDefinicoes.ConexaoGeral)
+            conexao = New OleDbConnection(modDefinicoes.ConexaoGeral)
             conexao.Open()
 
 
@@ -299,7 +305,9 @@ Partial Public Class frmAssistente
                     cdAlteraPas.CommandText = strSql
                     drAlteraPas = cdAlteraPas.ExecuteReader(CommandBehavior.CloseConnection)
                     drAlteraPas.Close()
-                Catch : End Try
+                Catch
+                    conexao.Close()
+                End Try
 
 
                 ' This runs even when the Tipo column already existed, because the inner Try only
@@ -453,8 +461,8 @@ Partial Public Class frmAssistente
             Dim conexao As New OleDbConnection(modDefinicoes.ConexaoGeral)
             conexao.Open()
 
-            dsUsuario = New DataSet
-            daUsuario = New OleDbDataAdapter(str, conexao)
+            Dim dsUsuario As New DataSet
+            Dim daUsuario As New OleDbDataAdapter(str, conexao)
             ' OLE DB parameters bind by position. The name is not used; this value fills the
             ' single ? in the query.
             daUsuario.SelectCommand.Parameters.AddWithValue("@usuario", ddlUsuarios.Text)
@@ -595,12 +603,13 @@ Partial Public Class frmAssistente
                 ' The id cell is assigned to a Long. A value that does not convert throws and is
                 ' logged, and nothing is deleted.
                 intCodigo = DataGridView1.Item(iColuna, intLinha).Value
+                Dim drExcluir As DataRow = dsUsuario.Tables("usuarios").Select("id = " & intCodigo)(0)
                 'excluir registro de relacao de ramais 
                 fnExcluiRegistroAcRamal(intCodigo)
-                ' The row is found by the grid's current index, so the table's row order must
-                ' match the grid's. With no current row, an exception is thrown and written to the
+                ' The row is found by its id, so the grid's sort order does not matter. With no
+                ' current row, an exception is thrown and written to the
                 ' log.
-                dsUsuario.Tables("usuarios").Rows(DataGridView1.CurrentRow.Index).Delete()
+                drExcluir.Delete()
                 ' The command builder supplies the DELETE that daUsuario.Update runs, so it must
                 ' exist before Update. AcceptChanges then clears the deleted state.
                 Dim cb As New OleDbCommandBuilder(daUsuario)
