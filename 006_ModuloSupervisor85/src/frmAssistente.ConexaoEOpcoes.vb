@@ -50,7 +50,8 @@ Partial Public Class frmAssistente
 
                         rs2 = cmd.ExecuteReader
                         rs2.Close()
-                    Catch
+                    Catch ex2 As Exception
+                        MsgBox(ex2.Message, MsgBoxStyle.Exclamation)
                     End Try
 
                 Else
@@ -108,8 +109,7 @@ Partial Public Class frmAssistente
                         textoSQL = textoSQL + "configurar_pas,"
                         textoSQL = textoSQL + "excluir_ligacoes,"
                         textoSQL = textoSQL + "listar_contatos,"
-                        textoSQL = textoSQL + "visualizar_contatos,"
-                        textoSQL = textoSQL + "visualizar_relatorios"
+                        textoSQL = textoSQL + "visualizar_contatos"
                         textoSQL = textoSQL + ") values ("
 
                         textoSQL = textoSQL + "'Usuario administrador',"
@@ -174,8 +174,9 @@ Partial Public Class frmAssistente
             End If
 
 
-            conexao.Close()
+            cn.Close()
         Catch ex As Exception
+            cn.Close()
             If ex.Message.Contains("encontrou a tabela") Then
 
                 MsgBox("Atenção. O arquivo de dados parece estar corrompido ou danificado. Favor entrar em contato com o suporte técnico.", MsgBoxStyle.Information)
@@ -188,7 +189,8 @@ Partial Public Class frmAssistente
                 Else
                     End
                 End If
-
+            Else
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End If
         End Try
 
@@ -209,8 +211,8 @@ Partial Public Class frmAssistente
 
         Else
             MsgBox("Senha inválida", MsgBoxStyle.Exclamation, "Supervisor 8.5 (Acesso)")
-            txtSenha.SelectAll()
-            txtSenha.Focus()
+            txtSenhaConfiguração.SelectAll()
+            txtSenhaConfiguração.Focus()
         End If
     End Sub
 
@@ -234,9 +236,10 @@ Partial Public Class frmAssistente
             End If
 
             rs.Close()
-            conexao.Close()
-        Catch
-
+            cn.Close()
+        Catch ex As Exception
+            cn.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
         Return valida
