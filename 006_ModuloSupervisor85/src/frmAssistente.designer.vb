@@ -242,7 +242,7 @@ Dim resources As System.ComponentModel.ComponentResourceManager = New System.Com
         '
         'OpenFileDialog1
         '
-        Me.OpenFileDialog1.DefaultExt = "*.mdf;*.mdb"
+        Me.OpenFileDialog1.DefaultExt = "mdb"
         Me.OpenFileDialog1.FileName = "OpenFileDialog1"
         Me.OpenFileDialog1.Filter = "Arquivo de dados access|*.mdb|Arquivo de dados sqlserver|*.mdf"
         '
