@@ -138,6 +138,8 @@ Friend Class frmCEscutaAoVivo
         If cmd_Conectar.Text = "Desconectar" Then
             WinsockControle.Close()
             WinsockUdpAudio.Close()
+            SetPrimeira = False
+            conectado = False
             cmd_Conectar.Text = "Conectar"
         Else
             Try
@@ -153,6 +155,11 @@ Friend Class frmCEscutaAoVivo
                 If WinsockControle.CtlState = skConstantes.sckConnected Then
                     Status0.Text = "Conectado (" & txt_IPServer.Text & ")"
                     cmd_Conectar.Text = "Desconectar"
+                End If
+
+                If WinsockUdpAudio.CtlState = skConstantes.sckClosed Then
+                    WinsockUdpAudio.LocalPort = 2005
+                    WinsockUdpAudio.Bind()
                 End If
 
             Catch
@@ -229,7 +236,7 @@ Friend Class frmCEscutaAoVivo
                 tmrConexao.Enabled = False
 
 
-                ' SetPrimeira makes REQ go out only once per form, on the first tick that sees the
+                ' SetPrimeira makes REQ go out only once per connection, on the first tick that sees the
                 ' connection up. The channel is sent zero-based, so channel 1 goes as "REQ;0".
                 If Not SetPrimeira Then
                     SetPrimeira = True
@@ -313,8 +320,19 @@ Friend Class frmCEscutaAoVivo
             Else
                 buf = TAMANHO_BUFFER
             End If
+            ' Each datagram's first two bytes are skipped and the rest goes after Arr's
+            ' current last element. For a 162-byte datagram with Arr ending at index 17, Arr
+            ' grows to index 177 and gains 160 audio bytes.
+            ReDim Preserve Arr(Current + UBound(data) - 1)
+
+            'Conecta o antigo buffer ao próximo buffer
+            Status1.Text = "Buffer: " & CStr(Current)
+            For i = 0 To UBound(data) - 2
+                Arr(Current + i + 1) = data(i + 2)  'Pulando os dois primeiros bytes 
+            Next
+
             ' Playback starts once Arr's last index reaches the threshold and nothing is playing.
-            ' While flagPlay is True the other branch keeps accumulating, and EndArrayPlay hands
+            ' While flagPlay is True incoming datagrams keep accumulating, and EndArrayPlay hands
             ' that buffer over.
             If Current >= buf And Not flagPlay Then
 
@@ -323,17 +341,6 @@ Friend Class frmCEscutaAoVivo
                 ExecPlayBuffer()
                 Status1.Text = "Buffer: 100%"
 
-            Else
-                ' Each datagram's first two bytes are skipped and the rest goes after Arr's
-                ' current last element. For a 162-byte datagram with Arr ending at index 17, Arr
-                ' grows to index 177 and gains 160 audio bytes.
-                ReDim Preserve Arr(Current + UBound(data) - 1)
-
-                'Conecta o antigo buffer ao próximo buffer
-                Status1.Text = "Buffer: " & CStr(Current)
-                For i = 0 To UBound(data) - 2
-                    Arr(Current + i + 1) = data(i + 2)  'Pulando os dois primeiros bytes 
-                Next
             End If
 
         Catch
@@ -681,6 +688,8 @@ file_dlg_erro_BtnSelect_Click:
 
         Catch
 
+        Finally
+            If g IsNot Nothing Then g.Dispose()
         End Try
     End Function
 
