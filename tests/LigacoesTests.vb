@@ -371,12 +371,17 @@ Public Class LigacoesMenuTests
         lista.dtInicio.Value = Now.AddDays(-1)
         lista.chkMedia.Checked = True
         Chama(lista, "cmdPesquisar_Click", Nothing, EventArgs.Empty)
-        Dim linhas As List(Of String) = lista.DataGridView2.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.Value)))).ToList()
-        Assert.Equal({Now.AddDays(-1).ToString("dd/MM/yyyy") & "|0|00:00:00|00:00:00", Now.ToString("dd/MM/yyyy") & "|2|00:00:03|00:00:02", "|||", "Total|2|00:00:03|00:00:02"}, linhas)
+        Dim linhas As Func(Of List(Of String)) = Function() lista.DataGridView2.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.Value)))).ToList()
+        Assert.Equal({Now.AddDays(-1).ToString("dd/MM/yyyy") & "|0|00:00:00|00:00:00", Now.ToString("dd/MM/yyyy") & "|2|00:00:03|00:00:02", "|||", "Total|2|00:00:03|00:00:02"}, linhas())
 
         Dim pdf As String = IO.Path.Combine(banco.Pasta, "resumo.pdf")
         RespondeDialogos(Sub() Chama(lista, "MenuContextoMediaArquivoPdf_Click", Nothing, EventArgs.Empty), pdf)
         Assert.StartsWith("%PDF", IO.File.ReadAllText(pdf).Substring(0, 4))
+
+        ' The Total row's average is the period's, not the sum of the daily ones (5 + 1.5).
+        banco.Executa("insert into ligacoes (pa_atendimento, tipo, telefone, ramal, importante, ouvida, arquivo, data_lig, hora, duracao) values (1, 'recebida', '1133', '201', 0, 0, 'x.wav', '" & Now.AddDays(-1).ToString("yyyy-MM-dd") & " 00:00:00', '10:00:00', 5)")
+        Chama(lista, "cmdPesquisar_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("Total|3|00:00:08|00:00:03", linhas().Last())
     End Sub
 
     <Fact>

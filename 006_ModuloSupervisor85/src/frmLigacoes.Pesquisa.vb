@@ -30,7 +30,11 @@ Partial Public Class frmLigacoes
             ProgressBar1.Visible = False
             ProgressBar1.Value = 0
 
-        Catch
+        Catch ex As Exception
+            If conexao IsNot Nothing Then conexao.Close()
+            ProgressBar1.Visible = False
+            ProgressBar1.Value = 0
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Function
 
@@ -47,6 +51,7 @@ Partial Public Class frmLigacoes
                 Me.Close()
             Catch
             End Try
+            Exit Sub
         End If
 
         Me.Cursor = Cursors.WaitCursor
@@ -130,10 +135,10 @@ Partial Public Class frmLigacoes
             ' Pads day and month to two digits, so "5" becomes "05".
             If dia.Length = 1 Then dia = "0" & dia
             If mes.Length = 1 Then mes = "0" & mes
-            ' A two-digit year gets the first digit of the current year put in front of it.
+            ' A two-digit year gets the first two digits of the current year put in front of it.
             If ano.Length = 2 Then
                 anoAtual = Now
-                ano = anoAtual.Year.ToString.Substring(0, 1) & ano
+                ano = anoAtual.Year.ToString.Substring(0, 2) & ano
             End If
 
             vetorData = Split(dtFinal.Text, "/")
@@ -144,7 +149,7 @@ Partial Public Class frmLigacoes
             If mesFinal.Length = 1 Then mesFinal = "0" & mesFinal
             If anoFinal.Length = 2 Then
                 anoAtual = Now
-                anoFinal = anoAtual.Year.ToString.Substring(0, 1) & anoFinal
+                anoFinal = anoAtual.Year.ToString.Substring(0, 2) & anoFinal
             End If
 
             menores = dtInicio.Text
@@ -167,6 +172,8 @@ Partial Public Class frmLigacoes
             ProgressBar1.Maximum = 30
             ' Runs one query per day, and the final date is included because of the <= test.
             Do While data <= maiores
+                Application.DoEvents()
+                If cancelar Then Exit Do
 
                 Try
 
@@ -206,8 +213,8 @@ Partial Public Class frmLigacoes
 
                     Media = dsDia.Tables(0).Rows(0)(2).ToString
                     If Not String.IsNullOrEmpty(Media) Then
-                        ' The Total row adds up the daily averages rather than averaging the whole
-                        ' period. Two days averaging 60 and 120 give 180.
+                        ' totalMedia keeps the sum of the daily averages; the Total row averages the
+                        ' whole period from totalDuracao and somaLigacoes instead.
                         totalMedia += CDbl(Media)
 
                         Media = modArquivo.fnFormataDuração(CInt(Media))
@@ -225,7 +232,7 @@ Partial Public Class frmLigacoes
                 Catch
                     ' The day still gets a row, and the date must advance here too, otherwise the
                     ' While loop would retry the same day forever.
-                    dtLigacoes.Rows.Add(data.ToString.Substring(0, 10), "00:00:00", "00:00:00", "00:00:00")
+                    dtLigacoes.Rows.Add(data.ToString.Substring(0, 10), "Erro", "00:00:00", "00:00:00")
                     data = data.AddDays(1)
                 End Try
 
@@ -236,7 +243,7 @@ Partial Public Class frmLigacoes
 
             ' The Total row uses the running sums collected in the loop. The blank row above only
             ' separates it visually.
-            dtLigacoes.Rows.Add("Total", somaLigacoes, modArquivo.fnFormataDuração(totalDuracao), modArquivo.fnFormataDuração(totalMedia))
+            dtLigacoes.Rows.Add("Total", somaLigacoes, modArquivo.fnFormataDuração(totalDuracao), modArquivo.fnFormataDuração(If(somaLigacoes > 0, CInt(totalDuracao / somaLigacoes), 0)))
 
             dsMediaPdf = New DataSet("dtmedia") 'monta um dataset diferente do selecionado para importar as tabelas de uma query
             dsMediaPdf.Tables.Add(dtLigacoes)
@@ -399,7 +406,7 @@ Partial Public Class frmLigacoes
             If mesInicio.Length = 1 Then mesInicio = "0" & mesInicio
             If anoInicio.Length = 2 Then
                 anoAtual = Now
-                anoInicio = anoAtual.Year.ToString.Substring(0, 1) & anoInicio
+                anoInicio = anoAtual.Year.ToString.Substring(0, 2) & anoInicio
             End If
 
             vetorData = Split(dtFinal.Text, "/")
@@ -410,7 +417,7 @@ Partial Public Class frmLigacoes
             If mesFinal.Length = 1 Then mesFinal = "0" & mesFinal
             If anoFinal.Length = 2 Then
                 anoAtual = Now
-                anoFinal = anoAtual.Year.ToString.Substring(0, 1) & anoFinal
+                anoFinal = anoAtual.Year.ToString.Substring(0, 2) & anoFinal
             End If
 
             ' Keeps numbers of 11 or more characters whose first digit is 0.
