@@ -42,13 +42,13 @@ Partial Public Class frmLigacoes
 
         'Corrige extensão caso não esteja igual com a exigida pelas preferências
         If File.Exists(diretorio) = False Then
-            ' The whole path is lowercased and every "mp3" or "wav" in it is swapped, folder names
-            ' included. For example, D:\mp3\x.MP3 becomes d:\wav\x.wav.
-            If diretorio.ToLower.Contains("mp3") Then
+            ' Only the extension is swapped between mp3 and wav; folder names are kept. For
+            ' example, D:\mp3\x.MP3 becomes D:\mp3\x.wav.
+            If Path.GetExtension(diretorio).ToLower.Contains("mp3") Then
                 'Tenta trocar a extensão
-                diretorio = diretorio.ToLower.Replace("mp3", "wav")
+                diretorio = Path.ChangeExtension(diretorio, "wav")
             Else
-                diretorio = diretorio.ToLower.Replace("wav", "mp3")
+                diretorio = Path.ChangeExtension(diretorio, "mp3")
             End If
 
             Try
@@ -73,7 +73,7 @@ Partial Public Class frmLigacoes
 
                         ' The call is marked heard as soon as the player process starts, not when
                         ' listening ends.
-                        System.Diagnostics.Process.Start("wmplayer.exe", diretorio)
+                        System.Diagnostics.Process.Start("wmplayer.exe", """" & diretorio & """")
                         fnMarcaLigaçãoOuvida()
 
                     Catch
@@ -150,6 +150,10 @@ Partial Public Class frmLigacoes
                     ' Failures go to Supervisor.log in the startup folder, and the user sees no
                     ' message.
                     fnSalvaLog(vbCrLf + " ->" + ex.Message + vbCrLf + "   [" + ex.StackTrace + "]", Application.StartupPath + "\Supervisor.log", True, True)
+                    flagStopClick = False
+                    lbPlStatus.Text = "STOP"
+                    BtnPlay.Visible = True
+                    cmdPause.Visible = False
                     Exit Sub
                 End Try
 
@@ -664,9 +668,9 @@ Partial Public Class frmLigacoes
             Next
 
             doc.Close()
-        End If
 
-        Shell("explorer /select, """ & SaveFileDialog1.FileName & """", AppWinStyle.MaximizedFocus)
+            Shell("explorer /select, """ & SaveFileDialog1.FileName & """", AppWinStyle.MaximizedFocus)
+        End If
 
 
     End Sub
