@@ -124,30 +124,37 @@ Partial Public Class frmLigacoes
             documentoPdf.SetPageSize(PageSize.A4.Rotate)
 
             ' FileMode.Create overwrites an existing file of the same name.
-            Dim gerapdf As PdfWriter = PdfWriter.GetInstance(documentoPdf, New FileStream(SaveFileDialog1.FileName, FileMode.Create))
-            documentoPdf.Open()
+            Dim fsPdf As New FileStream(SaveFileDialog1.FileName, FileMode.Create)
+            Try
+                Dim gerapdf As PdfWriter = PdfWriter.GetInstance(documentoPdf, fsPdf)
+                documentoPdf.Open()
 
-            For counttables As Integer = 0 To dsMediaPdf.Tables.Count - 1
+                For counttables As Integer = 0 To dsMediaPdf.Tables.Count - 1
+                    tabelaMediaPdfAtual = counttables
 
-                ' Four columns match the four titles and the four cells each row adds.
-                tabela = New PdfPTable(4)
-                linha = 0 'Coloquei porque, como são vários datagrids, isto estava me
-                'despistando, pois na linha 1 do segundo datagrid eu procurava pela
-                'linha 1+ o que sobrou do primeiro datagrid
-                coluna = 0
-                tabela = fnCriaTitulosMediaPDF(tabela)
-
-                While linha < dsMediaPdf.Tables(counttables).Rows.Count
-
-                    tabela = fnMontaLinhaPdf(linha, tabela)
-                    linha = linha + 1
+                    ' Four columns match the four titles and the four cells each row adds.
+                    tabela = New PdfPTable(4)
+                    linha = 0 'Coloquei porque, como são vários datagrids, isto estava me
+                    'despistando, pois na linha 1 do segundo datagrid eu procurava pela
+                    'linha 1+ o que sobrou do primeiro datagrid
                     coluna = 0
+                    tabela = fnCriaTitulosMediaPDF(tabela)
 
-                End While
-                documentoPdf.Add(tabela)
-            Next
+                    While linha < dsMediaPdf.Tables(counttables).Rows.Count
 
-            documentoPdf.Close()
+                        tabela = fnMontaLinhaPdf(linha, tabela)
+                        linha = linha + 1
+                        coluna = 0
+
+                    End While
+                    documentoPdf.Add(tabela)
+                Next
+
+                documentoPdf.Close()
+            Finally
+                tabelaMediaPdfAtual = 0
+                fsPdf.Close()
+            End Try
 
         End If
 
@@ -182,10 +189,10 @@ Partial Public Class frmLigacoes
         Dim fontecontrole As Font
         fontecontrole = New Font(iTextSharp.text.Font.FontFamily.COURIER, 8)
 
-        tabela.AddCell(New Phrase(dsMediaPdf.Tables(0).Rows(linha)(0).ToString, fontecontrole))
-        tabela.AddCell(New Phrase(dsMediaPdf.Tables(0).Rows(linha)(1).ToString, fontecontrole))
-        tabela.AddCell(New Phrase(dsMediaPdf.Tables(0).Rows(linha)(2).ToString, fontecontrole))
-        tabela.AddCell(New Phrase(dsMediaPdf.Tables(0).Rows(linha)(3).ToString, fontecontrole))
+        tabela.AddCell(New Phrase(dsMediaPdf.Tables(tabelaMediaPdfAtual).Rows(linha)(0).ToString, fontecontrole))
+        tabela.AddCell(New Phrase(dsMediaPdf.Tables(tabelaMediaPdfAtual).Rows(linha)(1).ToString, fontecontrole))
+        tabela.AddCell(New Phrase(dsMediaPdf.Tables(tabelaMediaPdfAtual).Rows(linha)(2).ToString, fontecontrole))
+        tabela.AddCell(New Phrase(dsMediaPdf.Tables(tabelaMediaPdfAtual).Rows(linha)(3).ToString, fontecontrole))
         fontecontrole = Nothing
         fnMontaLinhaPdf = tabela
 
@@ -194,7 +201,12 @@ Partial Public Class frmLigacoes
     Public Delegate Sub AtribuiGridWidth(ByVal coluna As Int32, ByVal width As Int32)
     Public Delegate Sub AtribuiMeText(ByVal texto As String)
 
+    ' Tabela de dsMediaPdf lida por fnMontaLinhaPdf
+    Private tabelaMediaPdfAtual As Integer = 0
+
     Private Sub RecalcularDuraçõesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RecalcularDuraçõesToolStripMenuItem.Click
+
+        If BkwAtualizaDuracao.IsBusy Then Exit Sub
 
         Dim strOriginalText As String = Me.Text
 
@@ -226,11 +238,7 @@ Partial Public Class frmLigacoes
 
         ' Volta para o primeiro item
         Try
-            ' With no cell at (0,0) the indexer throws and Maximum keeps its old value.
-            Me.DataGridView1(0, 0).Selected = True
-            ' Maximum is the row count because the value reported is a row count, not a
-            ' percentage: with 200 rows, 50 reported fills a quarter of the bar.
-            ProgressBar1.Maximum = DataGridView1.Rows.Count
+            Me.Invoke(New MethodInvoker(AddressOf PreparaProgressoDuracao))
         Catch
 
         End Try
@@ -240,10 +248,8 @@ Partial Public Class frmLigacoes
 
             ' Pressionado ESC ?
             If BkwAtualizaDuracao.CancellationPending Then
-                ' Leva o progresso para zero
-                ProgressBar1.Value = 0
-                ' Esconde o ProgressBar
-                ProgressBar1.Visible = False
+                ' Leva o progresso para zero e esconde o ProgressBar
+                Me.Invoke(New MethodInvoker(AddressOf EscondeProgressoDuracao))
                 Exit Sub
             End If
 
@@ -315,6 +321,24 @@ Partial Public Class frmLigacoes
                 End Try
             End If
         Next
+    End Sub
+
+    Private Sub PreparaProgressoDuracao()
+        Try
+            ' With no cell at (0,0) the indexer throws and Maximum keeps its old value.
+            Me.DataGridView1(0, 0).Selected = True
+            ' Maximum is the row count because the value reported is a row count, not a
+            ' percentage: with 200 rows, 50 reported fills a quarter of the bar.
+            ProgressBar1.Maximum = DataGridView1.Rows.Count
+        Catch
+        End Try
+    End Sub
+
+    Private Sub EscondeProgressoDuracao()
+        ' Leva o progresso para zero
+        ProgressBar1.Value = 0
+        ' Esconde o ProgressBar
+        ProgressBar1.Visible = False
     End Sub
 
     Private Sub BkwAtualizaDuracao_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles BkwAtualizaDuracao.ProgressChanged
