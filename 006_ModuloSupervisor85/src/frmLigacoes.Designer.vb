@@ -157,7 +157,7 @@ Partial Public Class frmLigacoes
     Private bindSource As New BindingSource
     Private dsMediaPdf As DataSet
 
-    Public Declare Ansi Function ShellEx Lib "SHELL32.DLL" Alias "ShellExecuteA" (ByVal hwnd As Long, ByVal lpszOp As String, ByVal lpszFile As String, ByVal lpszParams As String, ByVal LpszDir As String, ByVal FsShowCmd As Long) As Long
+    Public Declare Ansi Function ShellEx Lib "SHELL32.DLL" Alias "ShellExecuteA" (ByVal hwnd As IntPtr, ByVal lpszOp As String, ByVal lpszFile As String, ByVal lpszParams As String, ByVal LpszDir As String, ByVal FsShowCmd As Integer) As Integer
 
     Public Sub New()
         InitializeComponent()
