@@ -428,9 +428,10 @@ Partial Public Class frmLigacoes
             ' conexao must be closed on entry. OleDbConnection.Open throws
             ' InvalidOperationException on a connection that is already open.
             conexao.Open()
-            Dim reader As OleDbDataReader = comand.ExecuteReader()
+            Dim reader As OleDbDataReader = Nothing
 
             Try
+                reader = comand.ExecuteReader()
 
                 ds = New DataSet()
                 da = New OleDbDataAdapter(sql, conexao)
@@ -459,6 +460,8 @@ Partial Public Class frmLigacoes
                 While reader.Read()
                     If BackgroundWorker1.CancellationPending Then
                         comand.Cancel()
+                        e.Cancel = True
+                        Exit While
                     Else
                         dt.Rows.Add(reader(0), reader(1), reader(2), reader(3), _
                                     reader(4), reader(5), reader(6), reader(7), _
@@ -469,8 +472,8 @@ Partial Public Class frmLigacoes
 
                 End While
             Finally
-                da.Fill(dt)
-                reader.Close()
+                If reader IsNot Nothing Then reader.Close()
+                conexao.Close()
             End Try
         End If
     End Sub
@@ -507,7 +510,7 @@ Partial Public Class frmLigacoes
         Dim str As String = Me.Text
         Dim i As Long
         Try
-            i = 1
+            i = 0
 
             For Each row As DataGridViewRow In DataGridView1.Rows
 
@@ -535,8 +538,8 @@ Partial Public Class frmLigacoes
                     row.Cells("direcao").Value = ImageList1.Images(4)
                 End If
 
-                ' i starts at 1 and is incremented before reporting. With contador = 50, the first
-                ' row shows (2 / 50) * 100 = 4.00%.
+                ' i starts at 0 and is incremented before reporting. With contador = 50, the first
+                ' row shows (1 / 50) * 100 = 2.00%.
                 i = i + 1
                 DefinirTextoForm(((i / contador) * 100).ToString("0.00") & "% concluído, por favor aguarde... ")
                 ' This inner Try keeps a ReportProgress failure from reaching the outer Catch,
