@@ -357,6 +357,8 @@ Public Class LigacoesMenuTests
 
     <Fact>
     Public Sub RecalcularDuracoes_GravaADuracaoDeCadaArquivo()
+        ' The 2 s recording in stereo: twice the bytes, the same length.
+        CriaWav(IO.Path.Combine(banco.Pasta, Now.ToString("yyyy_MM_dd"), "0001" & hoje & "093000TXE201B1133224455.wav"), 2, 2)
         banco.Executa("update ligacoes set duracao = 0")
         Chama(lista, "cmdPesquisar_Click", Nothing, EventArgs.Empty)
         RespondeDialogos(Sub()

@@ -61,13 +61,13 @@ Public Module Telas
     End Function
 
     ''' <summary>A PCM WAV file of a tone: 8 kHz, 8-bit mono.</summary>
-    Public Sub CriaWav(ByVal caminho As String, ByVal segundos As Double)
-        Dim amostras As Integer = CInt(8000 * segundos)
+    Public Sub CriaWav(ByVal caminho As String, ByVal segundos As Double, Optional ByVal canais As Short = 1)
+        Dim amostras As Integer = CInt(8000 * segundos) * canais
         IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(caminho))
         Using escrita As New IO.BinaryWriter(IO.File.Create(caminho))
             escrita.Write(Text.Encoding.ASCII.GetBytes("RIFF")) : escrita.Write(36 + amostras) : escrita.Write(Text.Encoding.ASCII.GetBytes("WAVE"))
-            escrita.Write(Text.Encoding.ASCII.GetBytes("fmt ")) : escrita.Write(16) : escrita.Write(CShort(1)) : escrita.Write(CShort(1))
-            escrita.Write(8000) : escrita.Write(8000) : escrita.Write(CShort(1)) : escrita.Write(CShort(8))
+            escrita.Write(Text.Encoding.ASCII.GetBytes("fmt ")) : escrita.Write(16) : escrita.Write(CShort(1)) : escrita.Write(canais)
+            escrita.Write(8000) : escrita.Write(8000 * canais) : escrita.Write(canais) : escrita.Write(CShort(8))
             escrita.Write(Text.Encoding.ASCII.GetBytes("data")) : escrita.Write(amostras)
             For i As Integer = 0 To amostras - 1
                 escrita.Write(CByte(128 + 100 * Math.Sin(2 * Math.PI * 440 * i / 8000)))

@@ -35,8 +35,8 @@ Module modArquivo
     Public Function fnPegaCampoDuracao(ByVal arquivo As String) As String
         fnPegaCampoDuracao = 0
         If File.Exists(arquivo) = False Then Exit Function
-        ' Any path containing "wav" anywhere, including in a folder name, takes the header route.
-        If arquivo.ToLower.Contains("wav") Then
+        ' Only a path whose extension is ".wav" takes the header route.
+        If Path.GetExtension(arquivo).ToLower = ".wav" Then
             Try
                 fnPegaCampoDuracao = fnDuracaoWave(arquivo)
             Catch
@@ -140,6 +140,9 @@ Module modArquivo
             'end of data chunk - 8 bytes long
             'end of wave information reading
         Catch
+            br.Close()
+            Fl.Close()
+            Return 0
         End Try
 
         'calculates minutes and seconds
@@ -173,9 +176,9 @@ Module modArquivo
         End Try
         'good but inacurate number, it can process wave header of voice and speech files 
         Try
-            ' Example: a 160,044-byte file at 8000 Hz and 16 bits gives 160044 / 16000 = 10.0028,
+            ' Example: a 160,044-byte mono file at 8000 Hz and 16 bits gives 160044 / 16000 = 10.0028,
             ' which rounds to 10. A zero rate gives Infinity, ToInt32 throws, and the result is 0.
-            dWavdur = Convert.ToInt32(wavInfoStruct.fileLength / (wavFmtStruct.fmtSampleRate * (wavFmtStruct.fmtBitsPerSample / 8)))
+            dWavdur = Convert.ToInt32(wavInfoStruct.fileLength / (wavFmtStruct.fmtSampleRate * wavFmtStruct.fmtChannels * (wavFmtStruct.fmtBitsPerSample / 8)))
         Catch
             dWavdur = 0
         End Try
