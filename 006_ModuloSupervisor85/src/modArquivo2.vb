@@ -42,7 +42,7 @@ Module modArquivo2
 
     ''' <summary>
     ''' Returns whole seconds as text, or "0" when the file is missing or reading fails. Any path
-    ''' containing "wav", folder names included, takes the header route.
+    ''' whose extension is ".wav" takes the header route.
     ''' </summary>
     Public Function fnPegaCampoDuracao(ByVal arquivo As String) As String
 
@@ -55,7 +55,7 @@ Module modArquivo2
             Return retorno
         End If
 
-        If Not (arquivo.ToLower.Contains("wav")) Then
+        If Not (Path.GetExtension(arquivo).ToLower = ".wav") Then
 
             Try
                 wmp = New WindowsMediaPlayer
@@ -90,8 +90,8 @@ Module modArquivo2
     ByVal uReturnLength As Long, ByVal hwndCallback As Long) As Long
 
     ''' <summary>
-    ''' Reads a fixed 44-byte header layout: fmt chunk at 12, data chunk at 36. Read errors are
-    ''' ignored. A missing file returns 0.
+    ''' Reads a fixed 44-byte header layout: fmt chunk at 12, data chunk at 36. A read error
+    ''' returns 0. A missing file returns 0.
     ''' </summary>
     Public Function fnDuracaoWave(ByVal arquivo As String) As Long
 
@@ -160,6 +160,10 @@ Module modArquivo2
             wavDataStruct.dataSize = (br.ReadInt32)
 
         Catch
+            wavRiffStruct = Nothing
+            wavInfoStruct = Nothing
+            wavFmtStruct = Nothing
+            wavDataStruct = Nothing
         End Try
 
         Try
@@ -194,10 +198,10 @@ Module modArquivo2
 
         Try
 
-            ' Uses the whole file length, header included. Example: 8000 Hz, 16-bit, 1,600,044
-            ' bytes gives 1,600,044 / 16,000 = 100. A zero rate or sample size makes the quotient
-            ' infinite, so the Long conversion throws and X stays 0.
-            X = (wavInfoStruct.fileLength / (wavFmtStruct.fmtSampleRate * (wavFmtStruct.fmtBitsPerSample / 8)))
+            ' Uses the whole file length, header included. Example: 8000 Hz, 16-bit mono, 1,600,044
+            ' bytes gives 1,600,044 / 16,000 = 100. A zero rate, sample size or channel count makes
+            ' the quotient infinite, so the Long conversion throws and X stays 0.
+            X = (wavInfoStruct.fileLength / (wavFmtStruct.fmtSampleRate * wavFmtStruct.fmtChannels * (wavFmtStruct.fmtBitsPerSample / 8)))
 
         Catch
 
