@@ -42,7 +42,7 @@ Module modBasicFunctions
         ' A data file path set before this call takes precedence over the ini's dbFile.
         If ArquivoDeDados = "" Then ArquivoDeDados = config.fnObtemConfig("config", "dbFile")
         ' Keeps the folder part, so "D:\Dados\gravador.mdf" gives "D:\Dados".
-        If ArquivoDeDados <> "" Then DiretorioAudio = ArquivoDeDados.Substring(0, ArquivoDeDados.LastIndexOf("\"))
+        If ArquivoDeDados <> "" AndAlso ArquivoDeDados.LastIndexOf("\") >= 0 Then DiretorioAudio = ArquivoDeDados.Substring(0, ArquivoDeDados.LastIndexOf("\"))
 
         ' Each preference is read in its own Try, so one failed read is logged and the others
         ' still load. These blocks only ever set a preference to True and never reset one to
@@ -111,7 +111,7 @@ Module modBasicFunctions
         ' A path without .mdf or .mdb is cleared both in memory and in the ini, so no connection
         ' string is built and later loads skip it too.
         Try
-            If ArquivoDeDados <> "" And (ArquivoDeDados.Contains(".mdf") = False And ArquivoDeDados.Contains(".mdb") = False) Then
+            If ArquivoDeDados <> "" And (ArquivoDeDados.ToLowerInvariant().Contains(".mdf") = False And ArquivoDeDados.ToLowerInvariant().Contains(".mdb") = False) Then
                 ArquivoDeDados = ""
                 config.fnSalvaConfig("config", "dbfile", "")
             End If
@@ -120,8 +120,8 @@ Module modBasicFunctions
         End Try
 
         ' The test is Contains, so ".mdb" anywhere in the path selects the Access branch.
-        If ArquivoDeDados <> "" And (ArquivoDeDados.Contains(".mdf") = True Or ArquivoDeDados.Contains(".mdb") = True) Then
-            If ArquivoDeDados.Contains(".mdb") Then
+        If ArquivoDeDados <> "" And (ArquivoDeDados.ToLowerInvariant().Contains(".mdf") = True Or ArquivoDeDados.ToLowerInvariant().Contains(".mdb") = True) Then
+            If ArquivoDeDados.ToLowerInvariant().Contains(".mdb") Then
                 ConexaoGeral = "Provider=MICROSOFT.ACE.OLEDB.12.0;Data Source=" & ArquivoDeDados & "; Jet OLEDB:Database Password=SUA_SENHA_AQUI"
                 ' Jet 4.0 has no 64-bit provider, so a 64-bit process uses ACE instead.
                 If fnDetectaWindows64() Then
@@ -132,7 +132,7 @@ Module modBasicFunctions
 
                 Preferencias.TipoDatabase = tipoBanco.MSAccess
             Else
-                If ArquivoDeDados.Contains(".mdf") Then
+                If ArquivoDeDados.ToLowerInvariant().Contains(".mdf") Then
                     ' The ini ServerName replaces SqlServerName only when that is empty or
                     ' "(LOCAL)". A server already set elsewhere is kept.
                     If String.IsNullOrEmpty(config.fnObtemConfig("config", "ServerName")) = False Then
@@ -143,7 +143,7 @@ Module modBasicFunctions
                     End If
                     ' Both catalogs are on the sqlexpress named instance of the chosen server.
                     ' Only a path containing lansaro.mdf selects the lansaro catalog.
-                    If ArquivoDeDados.Contains("lansaro.mdf") Then
+                    If ArquivoDeDados.ToLowerInvariant().Contains("lansaro.mdf") Then
                         ConexaoGeral = "Provider=sqloledb;Data Source=" & SqlServerName & "\sqlexpress;Initial Catalog=lansaro;User ID=gravador;Password=SUA_SENHA_AQUI;"
                     Else
                         ConexaoGeral = "Provider=sqloledb;Data Source=" & SqlServerName & "\sqlexpress;Initial Catalog=gravador;User ID=gravador;Password=SUA_SENHA_AQUI;"
