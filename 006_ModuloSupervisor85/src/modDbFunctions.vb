@@ -26,10 +26,12 @@ Module modDbFunctions
 
             'Data reader para receber os dados do select
             dr = cmj.ExecuteReader(CommandBehavior.CloseConnection)
+            dr.Close()
 
 
         Catch ex As Exception
             fnSalvaLog(vbNewLine & " ->" & ex.Message & vbNewLine & "   [" + ex.StackTrace + "]", Application.StartupPath & "\Supervisor.log", True, True, "Supervisor85")
+            If objConnection IsNot Nothing Then objConnection.Close()
         End Try
     End Sub
 
@@ -106,7 +108,7 @@ Module modDbFunctions
 
             If dr.HasRows Then
                 dr.Read()
-                intID = Convert.ToInt16(dr.Item(0).ToString)
+                intID = Convert.ToInt32(dr.Item(0).ToString)
             End If
 
             dr.Close()
@@ -292,10 +294,11 @@ Module modDbFunctions
         Debug.Print("sbAlteraTabelaUsuarios")
         Dim cmj As New OleDbCommand
         Dim dr As OleDbDataReader
+        Dim objConnection As OleDbConnection = Nothing
 
         Try
             ' instancia um objeto conexao usando a stringconnection passada no construtor
-            Dim objConnection As OleDbConnection = New OleDbConnection(ConexaoGeral)
+            objConnection = New OleDbConnection(ConexaoGeral)
 
             ' abre uma conexao
             objConnection.Open()
@@ -310,8 +313,10 @@ Module modDbFunctions
 
             'Data reader para receber os dados do select
             dr = cmj.ExecuteReader(CommandBehavior.CloseConnection)
+            dr.Close()
 
         Catch ex As Exception
+            If objConnection IsNot Nothing Then objConnection.Close()
 
         End Try
     End Sub
@@ -347,9 +352,11 @@ Module modDbFunctions
             strSql = strSql & usuarioCodigo & ",'"
             strSql = strSql & Replace(usuarioLogado, "'", "''") & "')"
 
-            fnExecutaOledbSql(strSql, ConexaoGeral)
+            Return fnExecutaOledbSql(strSql, ConexaoGeral)
 
-        Catch
+        Catch ex As Exception
+            fnSalvaLog(vbNewLine & " ->" & ex.Message & vbNewLine & "   [" + ex.StackTrace + "]", Application.StartupPath & "\Supervisor.log", True, True, "Supervisor85")
+            Return False
         End Try
     End Function
 
