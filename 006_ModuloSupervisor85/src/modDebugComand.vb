@@ -52,6 +52,9 @@ Module modDebugComand
             rdr.Close()
             cnn.Close()
         Catch
+        Finally
+            If rdr IsNot Nothing AndAlso Not rdr.IsClosed Then rdr.Close()
+            cnn.Close()
         End Try
         cnn = Nothing
         rsAp = Nothing
@@ -64,11 +67,11 @@ Module modDebugComand
         If xIP.ToLower.Contains("mdb") Then
             Dim conexao As String = ConexaoGeral
             conexao = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & xIP & "; Jet OLEDB:Database Password=<DB_PASSWORD>"
-            fnExecutaOledbSql("Insert into supervisores(NomeSupervisor,Porta,SupervisorID,HoraAtualizado)values('127.0.0.1','3388','local','" & Now.ToString("dd/MM/yyyy HH:mm:ss") & "');", ConexaoGeral)
+            fnExecutaOledbSql("Insert into supervisores(NomeSupervisor,Porta,SupervisorID,HoraAtualizado)values('127.0.0.1','3388','local','" & Now.ToString("dd/MM/yyyy HH:mm:ss") & "');", conexao)
         Else
             Dim conexao As String = ConexaoGeral
             conexao = "Provider=sqloledb;Data Source=" & xIP & "\sqlexpress;Initial Catalog=gravador;User ID=gravador;Password=<DB_PASSWORD>;"
-            fnExecutaOledbSql("Insert into supervisores(NomeSupervisor,Porta,SupervisorID,HoraAtualizado)values('127.0.0.1','3388','local','" & Now.ToString("dd/MM/yyyy HH:mm:ss") & "');", ConexaoGeral)
+            fnExecutaOledbSql("Insert into supervisores(NomeSupervisor,Porta,SupervisorID,HoraAtualizado)values('127.0.0.1','3388','local','" & Now.ToString("dd/MM/yyyy HH:mm:ss") & "');", conexao)
         End If
 
     End Function
@@ -82,11 +85,11 @@ Module modDebugComand
         If xIP.ToLower.Contains("mdb") Then
             Dim conexao As String = ConexaoGeral
             conexao = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & xIP & "; Jet OLEDB:Database Password=<DB_PASSWORD>"
-            fnExecutaOledbSql("Insert into supervisores(NomeSupervisor,Porta,SupervisorID,HoraAtualizado)values('127.0.0.1','3388','local','" & Now.ToString("dd/MM/yyyy HH:mm:ss") & "');", ConexaoGeral)
+            fnExecutaOledbSql("Insert into supervisores(NomeSupervisor,Porta,SupervisorID,HoraAtualizado)values('127.0.0.1','3388','local','" & Now.ToString("dd/MM/yyyy HH:mm:ss") & "');", conexao)
         Else
             Dim conexao As String = ConexaoGeral
             conexao = "Provider=sqloledb;Data Source=" & xIP & "\sqlexpress;Initial Catalog=gravador;User ID=gravador;Password=<DB_PASSWORD>;"
-            fnExecutaOledbSql("Insert into supervisores(NomeSupervisor,Porta,SupervisorID,HoraAtualizado)values('127.0.0.1','3388','local','" & Now.ToString("dd/MM/yyyy HH:mm:ss") & "');", ConexaoGeral)
+            fnExecutaOledbSql("Insert into supervisores(NomeSupervisor,Porta,SupervisorID,HoraAtualizado)values('127.0.0.1','3388','local','" & Now.ToString("dd/MM/yyyy HH:mm:ss") & "');", conexao)
         End If
 
     End Function

@@ -181,6 +181,7 @@ Namespace Global.System.Data.OleDb
         Private ReadOnly nomes As New List(Of String)
         Private ReadOnly linhas As New List(Of Object())
         Private posicao As Integer = -1
+        Private fechado As Boolean
         Friend Conexao As OleDbConnection
 
         Friend Sub New(ByVal leitor As Mono.Data.Sqlite.SqliteDataReader)
@@ -220,6 +221,12 @@ Namespace Global.System.Data.OleDb
             End Get
         End Property
 
+        Public ReadOnly Property IsClosed As Boolean
+            Get
+                Return fechado
+            End Get
+        End Property
+
         Public Function Read() As Boolean
             posicao += 1
             Return posicao < linhas.Count
@@ -235,6 +242,7 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Close()
             posicao = linhas.Count
+            fechado = True
             If Conexao IsNot Nothing Then Conexao.Close()
         End Sub
 
