@@ -4,10 +4,11 @@ Module modManutencao
     ''' existing table as it is; the result is always False.
     ''' </summary>
     Public Function fnVerificaAuditoria() As Boolean
+        Dim conexao As OleDb.OleDbConnection = Nothing
         Try
             Dim dr As OleDb.OleDbDataReader
             Dim comm As New OleDb.OleDbCommand
-            Dim conexao As New OleDb.OleDbConnection(ConexaoGeral)
+            conexao = New OleDb.OleDbConnection(ConexaoGeral)
             conexao.Open()
             comm.Connection = conexao
             Dim sql As String
@@ -25,6 +26,8 @@ Module modManutencao
             dr = comm.ExecuteReader(CommandBehavior.CloseConnection)
             conexao.Close()
         Catch
+        Finally
+            If conexao IsNot Nothing Then conexao.Close()
         End Try
     End Function
 End Module
