@@ -43,6 +43,8 @@ Module modRegistro
             Return True
         Catch
             Return False
+        Finally
+            If Not Key Is Nothing Then Key.Close()
         End Try
 
     End Function
@@ -85,6 +87,7 @@ Module modRegistro
         Catch ex As Exception
             ErrInfo = ex.Message
         Finally
+            If Not objSubKey Is Nothing Then objSubKey.Close()
             ' In VB, Nothing = "" is True, so a missing value and an empty value both set the
             ' message. If the caller passes ErrInfo already filled, no message is added.
             If ErrInfo = "" And sAns = "" Then
