@@ -7,7 +7,7 @@ Module modRegistro
     Public Function fnWriteToRegistry(ByVal ParentKeyHive As RegistryHive, ByVal SubKeyName As String, _
                                             ByVal ValueName As String, ByVal Value As Object) As Boolean
         Dim ParentKey As RegistryKey
-        Dim SubKey As RegistryKey
+        Dim SubKey As RegistryKey = Nothing
 
         Try
             Select Case ParentKeyHive
@@ -38,6 +38,8 @@ Module modRegistro
 
         Catch ex As Exception
             fnWriteToRegistry = False
+        Finally
+            If SubKey IsNot Nothing Then SubKey.Close()
         End Try
         Return fnWriteToRegistry
     End Function
@@ -66,7 +68,7 @@ Module modRegistro
             Case RegistryHive.Users
                 RegKey = Registry.Users
         End Select
-        Dim SubKey As RegistryKey
+        Dim SubKey As RegistryKey = Nothing
         Dim RVal As String
 
         Try
@@ -83,6 +85,7 @@ Module modRegistro
             ' value all count as not found. ErrInfo is ByRef, and any non-empty text passed in
             ' suppresses this note.
             If ErrInfo = "" And RVal = "" Then ErrInfo = "No value found for requested registry key"
+            If SubKey IsNot Nothing Then SubKey.Close()
         End Try
         Return RVal
     End Function
