@@ -49,9 +49,7 @@ Public Class EmailTests
         Assert.Contains(dialogos, Function(d) d.Contains("Erro ao enviar email! o sistema retornou: "))
         Assert.True(formulario.cmdEnviar.Enabled)
         Assert.Empty(IO.Directory.GetFiles(correio))
-        ' The program leaves "Enviando..." shown after a failed send; the test takes it off the
-        ' screen before the next one.
-        SupervisorEmail.My.MyProject.Forms.frmEnvio.Close()
+        Assert.False(SupervisorEmail.My.MyProject.Forms.frmEnvio.Visible)
         formulario.Dispose()
         SupervisorEmail.My.MyProject.Forms.frmEnvio = Nothing
         Espera(Function() False, 0.5)

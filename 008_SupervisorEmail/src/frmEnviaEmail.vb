@@ -28,6 +28,7 @@ Public Class frmEnviaEmail
         Else
             Text = TextoBarraTitulos
             cmdEnviar.Enabled = True
+            frmEnvio.Close()
             MsgBox("Erro ao enviar email! o sistema retornou: " & strRet, MsgBoxStyle.Information)
         End If
 
@@ -47,7 +48,7 @@ Public Class frmEnviaEmail
         Dim intCont As Integer
         For intCont = 0 To UBound(matrizArquivos) Step 1
             If InStr(LCase(matrizArquivos(intCont)), "wav") <> 0 Or InStr(LCase(matrizArquivos(intCont)), "mp3") <> 0 Then
-                txtAnexo.Text = (txtAnexo.Text & matrizArquivos(intCont))
+                txtAnexo.Text = (txtAnexo.Text & If(txtAnexo.Text = "", "", ";") & matrizArquivos(intCont))
             End If
         Next
 
