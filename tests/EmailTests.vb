@@ -50,6 +50,7 @@ Public Class EmailTests
         Assert.True(formulario.cmdEnviar.Enabled)
         Assert.Empty(IO.Directory.GetFiles(correio))
         Assert.False(SupervisorEmail.My.MyProject.Forms.frmEnvio.Visible)
+        Assert.NotEqual("", SupervisorEmail.modEmails.fnEnviar("supervisor@example.com", "cliente", "teste", "", "", "", "", "127.0.0.1"))
         formulario.Dispose()
         SupervisorEmail.My.MyProject.Forms.frmEnvio = Nothing
         Espera(Function() False, 0.5)
