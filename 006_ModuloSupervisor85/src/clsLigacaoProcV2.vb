@@ -150,7 +150,7 @@ Public Class clsLigacaoProcV2
 
         Try
 
-            If arquivo.ToLower.Contains("wav") Then
+            If IO.Path.GetExtension(arquivo).ToLower = ".wav" Then
                 Dim duracaoWav As TimeSpan
                 duracaoWav = GetWavFileTimeSpan(arquivo)
                 ' TimeSpan.ToString gives hh:mm:ss followed by an optional fraction; taking the
