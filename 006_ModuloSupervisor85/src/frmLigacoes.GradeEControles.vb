@@ -105,15 +105,14 @@ Partial Public Class frmLigacoes
                     cmdPause.Visible = True
 
                     ' With this preference the recording plays from a fixed copy in the startup
-                    ' folder. The copy is audio.mp3 or audio.wav, chosen by whether the path
-                    ' contains "mp3".
+                    ' folder. The copy is audio.mp3 or audio.wav, chosen by the path's extension.
                     Select Case Preferencias.CopiarAntesDeTocar
                         Case False
                             lbPlStatus.Text = "PLAY"
                             AxNCTWavRecord1.Play(diretorio)
                         Case Else
                             lbPlStatus.Text = "COPIA"
-                            If diretorio.ToString.ToLower.Contains("mp3") Then
+                            If Path.GetExtension(diretorio).ToLower.Contains("mp3") Then
                                 Try
                                     Kill(Application.StartupPath & "\audio.mp3")
                                 Catch

@@ -63,14 +63,12 @@ Partial Public Class frmLigacoes
                 arquivo = DiretorioAudio & "\" & arquivo
             End If
             If Not System.IO.File.Exists(arquivo) Then
-                If arquivo.ToLower.Contains("mp3") Then
+                If Path.GetExtension(arquivo).ToLower.Contains("mp3") Then
                     Me.SaveFileDialog1.Filter = "Audio wav (*.wav)|*.wav"
-                    ' Replace runs on the whole lowercased path, so every "mp3" in folder names
-                    ' changes too, not just the extension.
-                    arquivo = arquivo.ToLower.Replace("mp3", "wav")
+                    arquivo = Path.ChangeExtension(arquivo, "wav")
                 Else
                     Me.SaveFileDialog1.Filter = "Audio mp3 (*.mp3)|*.mp3"
-                    arquivo = arquivo.ToLower.Replace("wav", "mp3")
+                    arquivo = Path.ChangeExtension(arquivo, "mp3")
                 End If
 
                 ' A red row marks a record whose stored extension does not match the file found on
@@ -209,13 +207,11 @@ Partial Public Class frmLigacoes
                 ProgressBar1.Visible = True
                 Application.DoEvents()
                 Try
-                    If arquivo.ToLower.Contains("mp3") Then
+                    If Path.GetExtension(arquivo).ToLower.Contains("mp3") Then
                         Try
                             ' File.Delete does not throw for a missing file, so a record whose
-                            ' audio is already gone still reaches the record deletion below. The
-                            ' Replace here is case-sensitive, unlike the multi-row branch, which
-                            ' lowercases first.
-                            System.IO.File.Delete(arquivo.Replace("mp3", "wav"))
+                            ' audio is already gone still reaches the record deletion below.
+                            System.IO.File.Delete(Path.ChangeExtension(arquivo, "wav"))
                             ' Only the first deleted file of each click is written to the audit
                             ' trail.
                             If foiRegistradoAuditoria = False Then
@@ -307,9 +303,9 @@ Partial Public Class frmLigacoes
                         ' already gone while every record remains.
                         ds.Tables(nomeTabelaPrincipal).Rows(row.Index).Delete()
 
-                        If arquivo.ToLower.Contains("mp3") Then
+                        If Path.GetExtension(arquivo).ToLower.Contains("mp3") Then
                             Try
-                                System.IO.File.Delete(arquivo.ToLower.Replace("mp3", "wav"))
+                                System.IO.File.Delete(Path.ChangeExtension(arquivo, "wav"))
                                 If foiRegistradoAuditoria = False Then
                                     fnAuditaOperacao("Excluiu, " & arquivo)
                                     foiRegistradoAuditoria = True

@@ -475,15 +475,14 @@ Partial Public Class frmLigacoes
         Application.DoEvents()
 
         For Each row As System.Windows.Forms.DataGridViewRow In DataGridView1.SelectedRows
-            ' When the file is missing, the whole path is lowercased and mp3/wav swapped
-            ' everywhere in it. The swapped path is sent even if it does not exist either, and the
-            ' row turns red.
+            ' When the file is missing, its extension is swapped between mp3 and wav. The swapped
+            ' path is sent even if it does not exist either, and the row turns red.
             Dim arquivoAudio As String = DiretorioAudio & "\" & row.Cells("Arquivo").Value.ToString
             If Not (File.Exists(arquivoAudio)) Then
-                If arquivoAudio.ToLower().Contains("mp3") Then
-                    arquivoAudio = arquivoAudio.ToLower().Replace("mp3", "wav")
+                If Path.GetExtension(arquivoAudio).ToLower.Contains("mp3") Then
+                    arquivoAudio = Path.ChangeExtension(arquivoAudio, "wav")
                 Else
-                    arquivoAudio = arquivoAudio.ToLower().Replace("wav", "mp3")
+                    arquivoAudio = Path.ChangeExtension(arquivoAudio, "mp3")
                 End If
                 Try
                     Me.DataGridView1.Rows(row.Index).DefaultCellStyle.ForeColor = Color.Red
@@ -522,10 +521,10 @@ Partial Public Class frmLigacoes
             If arquivoAudio = "" Then Exit Sub
             arquivoAudio = DiretorioAudio & "\" & arquivoAudio
             If Not File.Exists(arquivoAudio) Then
-                If arquivoAudio.ToLower().Contains("mp3") Then
-                    arquivoAudio = arquivoAudio.ToLower().Replace("mp3", "wav")
+                If Path.GetExtension(arquivoAudio).ToLower.Contains("mp3") Then
+                    arquivoAudio = Path.ChangeExtension(arquivoAudio, "wav")
                 Else
-                    arquivoAudio = arquivoAudio.ToLower().Replace("wav", "mp3")
+                    arquivoAudio = Path.ChangeExtension(arquivoAudio, "mp3")
                 End If
                 Me.DataGridView1.Rows(Me.DataGridView1.CurrentRow.Index).DefaultCellStyle.ForeColor = Color.Red
             End If
