@@ -66,7 +66,7 @@ Partial Public Class frmAssistente
 
             Else
 
-                If ConexaoGeral.Contains("mdb") Then
+                If ConexaoGeral.ToLowerInvariant().Contains("mdb") Then
 
 
                     textoSQL = "Insert into usuarios( "

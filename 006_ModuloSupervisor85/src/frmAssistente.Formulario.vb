@@ -197,8 +197,8 @@ Partial Public Class frmAssistente
         ' The extension test matches ".mdb" or ".mdf" anywhere in the text, not only at the end.
         ' An empty box skips the test.
         If Not String.IsNullOrEmpty(txtArquivoDeDados.Text) Then
-            If Not txtArquivoDeDados.Text.Contains(".mdb") Then
-                If Not txtArquivoDeDados.Text.Contains(".mdf") Then
+            If Not txtArquivoDeDados.Text.ToLowerInvariant().Contains(".mdb") Then
+                If Not txtArquivoDeDados.Text.ToLowerInvariant().Contains(".mdf") Then
                     Wizard1.NextEnabled = False
                 Else
                     Wizard1.NextEnabled = True
@@ -250,7 +250,7 @@ Partial Public Class frmAssistente
                 ' path loads the login list and skips straight to page 3.
                 If e.OldIndex = 1 Then
                     'Checando se modo será md2k ou local,
-                    If txtArquivoDeDados.Text.Contains(".mdf") Then
+                    If txtArquivoDeDados.Text.ToLowerInvariant().Contains(".mdf") Then
                         'Em caso de modo md2k oculta o controle de escolha de login e s/ exibe a opção de verificar servidor
                         Wizard1.BackEnabled = True
                         Wizard1.NextEnabled = False
@@ -342,7 +342,7 @@ Partial Public Class frmAssistente
 
         ' A path already loaded from config at Load time wins over the text box.
         If ArquivoDeDados = "" Then
-            If txtArquivoDeDados.Text.Contains(".mdf") Then
+            If txtArquivoDeDados.Text.ToLowerInvariant().Contains(".mdf") Then
                 Try
                     ArquivoDeDados = txtArquivoDeDados.Text
                 Catch

@@ -16,9 +16,9 @@ Partial Public Class frmAssistente
             ' none, so "C:\dados\gravador.mdb" gives "C:\dados".
             DiretorioAudio = txtArquivoDeDados.Text.Substring(0, Math.Max(0, txtArquivoDeDados.Text.LastIndexOf("\")))
             ArquivoDeDados = txtArquivoDeDados.Text
-            ' This check is case-sensitive and picks Jet for any path containing ".mdb". Every
-            ' other path is treated as SQL Server Express on SqlServerName.
-            If ArquivoDeDados.Contains(".mdb") Then
+            ' This check picks Jet for any path containing ".mdb", in any case. Every other path
+            ' is treated as SQL Server Express on SqlServerName.
+            If ArquivoDeDados.ToLowerInvariant().Contains(".mdb") Then
                 ConexaoGeral = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ArquivoDeDados & "; Jet OLEDB:Database Password=<DB_PASSWORD>"
             Else
                 ' Only a gravador.mdf path uses the gravador catalog. Any other non-.mdb path
