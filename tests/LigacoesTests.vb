@@ -251,6 +251,9 @@ Public Class LigacoesMenuTests
 
     <Fact>
     Public Sub Excluir_ApagaArquivoELinhaComAuditoriaESemPermissaoRecusa()
+        ' Sorted the other way, the grid's first row is the table's last.
+        lista.DataGridView1.Sort(lista.DataGridView1.Columns("Arquivo"), System.ComponentModel.ListSortDirection.Ascending)
+        lista.DataGridView1.CurrentCell = lista.DataGridView1(2, 0)
         Dim arquivo As String = IO.Path.Combine(banco.Pasta, CStr(lista.DataGridView1.CurrentRow.Cells("Arquivo").Value).Replace("\", "/"))
         Dim id As Object = Codigo
         modDefinicoes.usuarioLogado = "ana"

@@ -286,10 +286,10 @@ Public Class frmContatos
         Else
             If defEstadoEditando = True Then
                 Try
-                    ' defRegistroAtual is a grid row index used as a DataTable row index. Any
-                    ' search between selecting and saving replaces the table, and the index then
-                    ' points into the new one.
-                    myDataRow = dsContatos.Tables(nomeTabelaPrincipal).Rows.Item(defRegistroAtual)
+                    ' defRegistroAtual is a grid row index, read through the default view the
+                    ' grid shows. Any search between selecting and saving replaces the table, and
+                    ' the index then points into the new one.
+                    myDataRow = dsContatos.Tables(nomeTabelaPrincipal).DefaultView(defRegistroAtual).Row
                     myDataRow.BeginEdit()
                     myDataRow("Nome") = txtNome.Text
                     myDataRow("Email") = txtEmail.Text
@@ -329,9 +329,9 @@ Public Class frmContatos
     Private Sub cmdExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExcluir.Click
         If MsgBox("Deseja realmente excluir o registro ?", MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.Yes Then
             Try
-                ' Deletion uses the grid's current row, not defRegistroAtual, and assumes the grid
-                ' rows are in table order.
-                dsContatos.Tables(nomeTabelaPrincipal).Rows.Item(Me.DataGridView1.CurrentRow.Index).Delete()
+                ' Deletion uses the grid's current row, not defRegistroAtual, read through the
+                ' default view the grid shows.
+                dsContatos.Tables(nomeTabelaPrincipal).DefaultView(Me.DataGridView1.CurrentRow.Index).Row.Delete()
                 Dim MyCommandBuilder As OleDbCommandBuilder = New OleDbCommandBuilder(daContatos)
                 daContatos.Update(dsContatos, nomeTabelaPrincipal)
                 dsContatos.AcceptChanges()

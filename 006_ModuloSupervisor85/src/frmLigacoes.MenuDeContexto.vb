@@ -236,9 +236,9 @@ Partial Public Class frmLigacoes
 
                     Try
 
-                        ' The DataTable row is picked by the grid row index, so the grid must list
-                        ' rows in the same order as the table for the right record to be removed.
-                        ds.Tables(nomeTabelaPrincipal).Rows(DataGridView1.CurrentRow.Index).Delete()
+                        ' The DataTable row is picked through the default view the grid shows, so
+                        ' the right record is removed also when the grid is sorted.
+                        ds.Tables(nomeTabelaPrincipal).DefaultView(DataGridView1.CurrentRow.Index).Row.Delete()
                         Dim bld As OleDb.OleDbCommandBuilder
                         ' The command builder must exist before Update so the adapter has a DELETE
                         ' command. It needs the adapter's select to return a primary key.
@@ -263,7 +263,7 @@ Partial Public Class frmLigacoes
                     ' system reports errors in English.
                     If log1.Message.ToLower.Contains("could not find a part of the path") Then
                         Try
-                            ds.Tables(nomeTabelaPrincipal).Rows(DataGridView1.CurrentRow.Index).Delete()
+                            ds.Tables(nomeTabelaPrincipal).DefaultView(DataGridView1.CurrentRow.Index).Row.Delete()
                             Dim bld As OleDb.OleDbCommandBuilder
                             bld = New OleDb.OleDbCommandBuilder(da)
                             da.Update(ds, nomeTabelaPrincipal)
@@ -301,7 +301,7 @@ Partial Public Class frmLigacoes
                         ' The record is only marked here. Nothing reaches the database until the
                         ' single Update after the loop, so if that Update fails the files are
                         ' already gone while every record remains.
-                        ds.Tables(nomeTabelaPrincipal).Rows(row.Index).Delete()
+                        ds.Tables(nomeTabelaPrincipal).DefaultView(row.Index).Row.Delete()
 
                         If Path.GetExtension(arquivo).ToLower.Contains("mp3") Then
                             Try
