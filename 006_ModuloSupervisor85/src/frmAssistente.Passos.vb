@@ -500,7 +500,7 @@ Partial Public Class frmAssistente
     End Function
 
     Private Sub btnAbrirArquivo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAbrirArquivo.Click
-        OpenFileDialog1.DefaultExt = "*.mdf;*.mdb"
+        OpenFileDialog1.DefaultExt = "mdb"
         OpenFileDialog1.FileName = "*.mdf;*.mdb"
         OpenFileDialog1.Filter = "Arquivo de dados Access (*.mdb)|*.mdb|Arquivo de dados SqlServer (*.mdf)|*.mdf"
         ' Index 1 shows Access files first.
