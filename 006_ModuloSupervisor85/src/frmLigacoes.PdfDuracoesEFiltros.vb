@@ -130,7 +130,6 @@ Partial Public Class frmLigacoes
                 documentoPdf.Open()
 
                 For counttables As Integer = 0 To dsMediaPdf.Tables.Count - 1
-                    tabelaMediaPdfAtual = counttables
 
                     ' Four columns match the four titles and the four cells each row adds.
                     tabela = New PdfPTable(4)
@@ -142,7 +141,7 @@ Partial Public Class frmLigacoes
 
                     While linha < dsMediaPdf.Tables(counttables).Rows.Count
 
-                        tabela = fnMontaLinhaPdf(linha, tabela)
+                        tabela = fnMontaLinhaPdf(linha, tabela, counttables)
                         linha = linha + 1
                         coluna = 0
 
@@ -152,7 +151,6 @@ Partial Public Class frmLigacoes
 
                 documentoPdf.Close()
             Finally
-                tabelaMediaPdfAtual = 0
                 fsPdf.Close()
             End Try
 
@@ -182,17 +180,18 @@ Partial Public Class frmLigacoes
     End Function
 
     ''' <summary>
-    ''' Adds columns 0 to 3 of row linha by position, so their order must match the titles.
+    ''' Adds columns 0 to 3 of row linha of table indiceTabela by position, so their order must
+    ''' match the titles.
     ''' </summary>
-    Public Function fnMontaLinhaPdf(ByVal linha As Integer, ByRef tabela As PdfPTable) As PdfPTable
+    Public Function fnMontaLinhaPdf(ByVal linha As Integer, ByRef tabela As PdfPTable, ByVal indiceTabela As Integer) As PdfPTable
 
         Dim fontecontrole As Font
         fontecontrole = New Font(iTextSharp.text.Font.FontFamily.COURIER, 8)
 
-        tabela.AddCell(New Phrase(dsMediaPdf.Tables(tabelaMediaPdfAtual).Rows(linha)(0).ToString, fontecontrole))
-        tabela.AddCell(New Phrase(dsMediaPdf.Tables(tabelaMediaPdfAtual).Rows(linha)(1).ToString, fontecontrole))
-        tabela.AddCell(New Phrase(dsMediaPdf.Tables(tabelaMediaPdfAtual).Rows(linha)(2).ToString, fontecontrole))
-        tabela.AddCell(New Phrase(dsMediaPdf.Tables(tabelaMediaPdfAtual).Rows(linha)(3).ToString, fontecontrole))
+        tabela.AddCell(New Phrase(dsMediaPdf.Tables(indiceTabela).Rows(linha)(0).ToString, fontecontrole))
+        tabela.AddCell(New Phrase(dsMediaPdf.Tables(indiceTabela).Rows(linha)(1).ToString, fontecontrole))
+        tabela.AddCell(New Phrase(dsMediaPdf.Tables(indiceTabela).Rows(linha)(2).ToString, fontecontrole))
+        tabela.AddCell(New Phrase(dsMediaPdf.Tables(indiceTabela).Rows(linha)(3).ToString, fontecontrole))
         fontecontrole = Nothing
         fnMontaLinhaPdf = tabela
 
@@ -200,9 +199,6 @@ Partial Public Class frmLigacoes
     Public Delegate Sub AtribuiCmdPesquisarText(ByVal texto As String)
     Public Delegate Sub AtribuiGridWidth(ByVal coluna As Int32, ByVal width As Int32)
     Public Delegate Sub AtribuiMeText(ByVal texto As String)
-
-    ' Tabela de dsMediaPdf lida por fnMontaLinhaPdf
-    Private tabelaMediaPdfAtual As Integer = 0
 
     Private Sub RecalcularDuraçõesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RecalcularDuraçõesToolStripMenuItem.Click
 
