@@ -7,11 +7,11 @@ Public Class clsLigacaoProcV3
         If arquivo Like "*TX*" Then
             Return "Originada"
 
-        ElseIf arquivo Like "*RX*" AndAlso Not arquivo Like "*RXEN*" Then
-            Return "Recebida"
-
         ElseIf arquivo Like "*RXEN*" Then
             Return "Não atendida"
+
+        ElseIf arquivo Like "*RX*" Then
+            Return "Recebida"
         Else
             Return "Recebida"
         End If
