@@ -60,7 +60,7 @@ Public Module Telas
         Return vistos
     End Function
 
-    ''' <summary>A PCM WAV file of a tone: 8 kHz, 8-bit mono.</summary>
+    ''' <summary>A PCM WAV file of a tone: 8 kHz, 8-bit, mono unless canais says otherwise.</summary>
     Public Sub CriaWav(ByVal caminho As String, ByVal segundos As Double, Optional ByVal canais As Short = 1)
         Dim amostras As Integer = CInt(8000 * segundos) * canais
         IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(caminho))

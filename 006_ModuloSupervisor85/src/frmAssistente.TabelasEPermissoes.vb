@@ -607,8 +607,7 @@ Partial Public Class frmAssistente
                 'excluir registro de relacao de ramais 
                 fnExcluiRegistroAcRamal(intCodigo)
                 ' The row is found by its id, so the grid's sort order does not matter. With no
-                ' current row, an exception is thrown and written to the
-                ' log.
+                ' current row, an exception is thrown and written to the log.
                 drExcluir.Delete()
                 ' The command builder supplies the DELETE that daUsuario.Update runs, so it must
                 ' exist before Update. AcceptChanges then clears the deleted state.
