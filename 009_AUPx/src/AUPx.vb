@@ -49,16 +49,17 @@ Public Class AUPx
             Using wc
                 Dim writeStream As System.IO.Stream = New System.IO.FileStream(Application.StartupPath & "\" & _EndereçoLocal, System.IO.FileMode.Create, System.IO.FileAccess.Write, IO.FileShare.None)
                 Dim Length As Integer = 0
-                Dim RealLenght() As Byte = New Byte(CInt(ByteTotal)) {}
+                Dim RealLenght() As Byte = New Byte(8191) {}
                 Length = stream.Read(RealLenght, 0, RealLenght.Length)
                 While Length > 0
                     writeStream.Write(RealLenght, 0, Length)
                     ByteTotalCorrente = ByteTotalCorrente + CInt(Length)
                     Dim parcial As Double = Convert.ToDouble(ByteTotalCorrente)
-                    Dim total As Double = Convert.ToDouble(RealLenght.Length)
+                    Dim total As Double = Convert.ToDouble(ByteTotal)
                     Dim progress As Double = parcial / total
                     Dim PercDone As Integer = CInt((progress * 100))
-                    BackgroundWorker1.ReportProgress(PercDone)
+                    ' A server that sends no length (-1) leaves the bar where it is.
+                    If ByteTotal > 0 Then BackgroundWorker1.ReportProgress(PercDone)
                     Length = stream.Read(RealLenght, 0, RealLenght.Length)
                 End While
                 writeStream.Close()
@@ -73,9 +74,16 @@ Public Class AUPx
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            Me.lbStatus.Text = "Erro ao baixar atualização."
+            Me.ProgressBar1.Value = 0
+            Exit Sub
+        End If
         Me.lbStatus.Text = "Donwload completo."
         RaiseEvent DownloadPacoteConcluido(Nothing, Nothing)
         Me.ProgressBar1.Value = 0
+        ' The automatic update runs the installer once it is all on disk.
+        If _AtualizaAutomaticamente = True Then fnAtualiza()
     End Sub
 
     Private Sub tmrVerificacao_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrVerificacao.Tick
@@ -204,7 +212,6 @@ Public Class AUPx
                         RaiseEvent NovaVersaoDisponivelEncontrada()
                         If _AtualizaAutomaticamente = True Then
                             ExecDownload()
-                            fnAtualiza()
                         End If
                     Else
                         RaiseEvent NenhumaVersaoDisponivelEncontrada()
