@@ -66,6 +66,56 @@ Public Class SobreTests
     End Sub
 
     <Fact>
+    Public Sub VersaoNova_DownloadQueFalhaNaoDizCompletoNemRodaOInstalador()
+        AbreComServidor("8.5.1")
+        IO.File.Delete(IO.Path.Combine(banco.Pasta, "site", "update", "Supervisor", "SetupSupervisor85RC1.exe"))
+        RespondeDialogos(Sub()
+                             Chama(sobre, "Label5_Click", Nothing, EventArgs.Empty)
+                             Assert.True(Espera(Function() sobre.AuPx1.Controls("lbStatus").Text = "Erro ao baixar atualização.", 15))
+                         End Sub)
+        Espera(Function() False, 1)
+        Assert.False(IO.File.Exists(IO.Path.Combine(Application.StartupPath, "AgUpdate.log")))
+    End Sub
+
+    ''' <summary>
+    ''' The automatic update from a server that sends no length (chunked): the installer is run
+    ''' once, after the whole file is on disk.
+    ''' </summary>
+    <Fact>
+    Public Sub AtualizacaoAutomatica_SemTamanhoBaixaTudoAntesDeRodarOInstalador()
+        Dim instalador() As Byte = IO.File.ReadAllBytes(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "AgUpdate.exe"))
+        servidor = New Net.HttpListener()
+        servidor.Prefixes.Add("http://127.0.0.1:" & porta & "/")
+        servidor.Start()
+        Dim ouvinte As Net.HttpListener = servidor
+        Dim atende As New Threading.Thread(
+            Sub()
+                While ouvinte.IsListening
+                    Try
+                        Dim contexto As Net.HttpListenerContext = ouvinte.GetContext()
+                        Dim dados() As Byte = If(contexto.Request.Url.AbsolutePath.EndsWith(".up"), Text.Encoding.ASCII.GetBytes("[versao]" & vbLf & "atual=8.5.1" & vbLf), instalador)
+                        contexto.Response.SendChunked = True
+                        contexto.Response.OutputStream.Write(dados, 0, dados.Length)
+                        contexto.Response.Close()
+                    Catch
+                    End Try
+                End While
+            End Sub) With {.IsBackground = True}
+        atende.Start()
+        Using atualizador As New AUPx.AUPx()
+            atualizador.EndereçoArquivoVersao = "http://127.0.0.1:" & porta & "/supervisor.up"
+            atualizador.EndereçoArquivoVersaoLocal = IO.Path.Combine(Application.StartupPath, "supervisor.up")
+            atualizador.EndereçoDownload = "http://127.0.0.1:" & porta & "/SetupSupervisor85RC1.exe"
+            atualizador.VersaoNoLocal = "8.5.0"
+            atualizador.AtualizaAutomaticamente = True
+            atualizador.fnVerificaPorAtualizaçãoOnline()
+            Assert.True(Espera(Function() IO.File.Exists(IO.Path.Combine(Application.StartupPath, "AgUpdate.log")), 15))
+        End Using
+        Assert.Equal(instalador.Length, New IO.FileInfo(IO.Path.Combine(Application.StartupPath, "AgUpdate.exe")).Length)
+        Assert.Contains("instalador iniciado: /SILENT /NORESTART", IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "AgUpdate.log")))
+    End Sub
+
+    <Fact>
     Public Sub MesmaVersao_DizQueEhAMaisRecente()
         AbreComServidor("8.5.0")
         Dim dialogos As List(Of String) = RespondeDialogos(Sub() Chama(sobre, "Label5_Click", Nothing, EventArgs.Empty))
