@@ -83,8 +83,8 @@ Partial Public Class frmLigacoes
             End If
 
             ' The dialog suggests a .mp3 name. The .wav is copied under the chosen name and handed
-            ' to the converter, and once the .mp3 is there the .wav copy is removed. Errors in
-            ' these steps are swallowed.
+            ' to the converter, and once the .mp3 is there the .wav copy is removed. An error in
+            ' these steps is shown to the user.
             If arquivo.ToLower.Contains(".wav") Then
                 Me.SaveFileDialog1.FileName = Path.ChangeExtension(arquivo, ".mp3")
                 Me.SaveFileDialog1.Title = "Salvar arquivo de ligação..."
@@ -101,6 +101,7 @@ Partial Public Class frmLigacoes
                         End If
 
                     Catch ex As Exception
+                        MsgBox("Não foi possível salvar a ligação. " & ex.Message, MsgBoxStyle.Exclamation, "Salvar arquivo de ligação...")
                     End Try
                 End If
             Else
@@ -111,6 +112,7 @@ Partial Public Class frmLigacoes
                     Try
                         FileCopy(arquivo, Me.SaveFileDialog1.FileName)
                     Catch ex As Exception
+                        MsgBox("Não foi possível salvar a ligação. " & ex.Message, MsgBoxStyle.Exclamation, "Salvar arquivo de ligação...")
                     End Try
                 End If
             End If
@@ -429,7 +431,7 @@ Partial Public Class frmLigacoes
         Catch
         End Try
         Try
-            Dim x As Process = Process.Start(Application.StartupPath & "\acmi.exe", " " & Application.StartupPath & "\RecordCD.list ")
+            Dim x As Process = Process.Start(Application.StartupPath & "\acmi.exe", " """ & Application.StartupPath & "\RecordCD.list"" ")
             ' The form stays blocked until the recording module exits.
             x.WaitForExit()
 

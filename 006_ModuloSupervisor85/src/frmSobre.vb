@@ -26,7 +26,7 @@ Public Class frmSobre
     End Sub
 
     Private Sub AuPx1_DownloadPacoteConcluido(ByVal sender As Object, ByVal e As System.EventArgs) Handles AuPx1.DownloadPacoteConcluido
-        Shell(Application.StartupPath + "\" + AuPx1.EndereçoLocal + " /SILENT /NORESTART")
+        Shell("""" + Application.StartupPath + "\" + AuPx1.EndereçoLocal + """ /SILENT /NORESTART")
     End Sub
 
     Private Sub AuPx1_EncerramentoSolicitado() Handles AuPx1.EncerramentoSolicitado
