@@ -281,6 +281,10 @@ Public Class LigacoesMenuTests
         Assert.True(IO.File.Exists(destino))
         Assert.False(IO.File.Exists(IO.Path.ChangeExtension(destino, ".wav")))
         Assert.InRange(WMPLib.MediaLength.Seconds(destino), 0.5, 2.0)
+
+        ' A copy that fails (into a folder that is not there) is told to the user.
+        Dim falha As List(Of String) = RespondeDialogos(Sub() Chama(lista, "SalvarComoToolStripMenuItem_Click", Nothing, EventArgs.Empty), IO.Path.Combine(banco.Pasta, "sumiu", "falha.mp3"))
+        Assert.Contains(falha, Function(d) d.Contains("Não foi possível salvar a ligação."))
     End Sub
 
     <Fact>
