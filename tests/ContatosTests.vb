@@ -89,6 +89,21 @@ Public Class ContatosTests
     End Sub
 
     <Fact>
+    Public Sub Alterar_FalhaAoGravarAvisaENaoDizQueGravou()
+        banco.Executa("create trigger bloqueia before update on contatos begin select raise(abort, 'contato bloqueado'); end")
+        contatos.Show()
+        contatos.txtPesquisar.Text = "João"
+        Chama(contatos, "cmdPesquisar_Click", Nothing, EventArgs.Empty)
+        contatos.DataGridView1.CurrentCell = contatos.DataGridView1(1, 0)
+        Chama(contatos, "fnSelecionaRegistroGrid")
+        contatos.txtFone2.Text = "33445566"
+        Dim dialogos As List(Of String) = RespondeDialogos(Sub() Chama(contatos, "cmdGravar_Click", Nothing, EventArgs.Empty))
+        Assert.Contains(dialogos, Function(d) d.Contains("contato bloqueado"))
+        Assert.DoesNotContain(dialogos, Function(d) d.Contains("sucesso"))
+        Assert.Equal("11999998888", banco.Consulta("select fone2 from contatos where nome = 'João Lima'").Single())
+    End Sub
+
+    <Fact>
     Public Sub Imprimir_MostraAFichaDoContato()
         contatos.Show()
         contatos.txtPesquisar.Text = "João"

@@ -305,6 +305,10 @@ Public Class frmContatos
                     myDataRow.AcceptChanges()
                     myDataRow.EndEdit()
                 Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Erro")
+                    ' Reloading drops the edit that failed to save, as for a failed insert.
+                    Call fnPopulaDataAdapterEDataSet()
+                    Exit Sub
                 End Try
             End If
         End If
