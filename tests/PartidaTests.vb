@@ -68,6 +68,27 @@ Public Class PartidaTests
     End Sub
 
     <Fact>
+    Public Sub Admin_NoSqlServerCriadoPeloSegundoInsertQuandoOPrimeiroFalha()
+        ' A users table that requires the name, which the first SQL Server insert leaves out.
+        banco.Executa("drop table usuarios; create table usuarios (id INTEGER PRIMARY KEY AUTOINCREMENT, nome TEXT NOT NULL, usuario TEXT, senha TEXT, " &
+                      "baixar_ligacoes bit, configurar bit, configurar_pas bit, excluir_ligacoes bit, listar_contatos bit, visualizar_contatos bit, visualizar_relatorios bit, ramal TEXT, telefone TEXT)")
+        Dim tipo As String = Preferencias.TipoDatabase
+        Preferencias.TipoDatabase = tipoBanco.MSSqlServer
+        Try
+            Global.ModuloSupervisor85.My.MyProject.Forms.frmLogin.fnAlteraConfereAdmin()
+        Finally
+            Preferencias.TipoDatabase = tipo
+        End Try
+        Assert.Equal("Usuario administrador", banco.Consulta("select nome from usuarios where usuario = 'admin'").Single())
+    End Sub
+
+    <Fact>
+    Public Sub Config_GravarDizQueGravou()
+        Assert.True(New clsConfig().fnSalvaConfig("config", "CAMINHO", "/srv/gravador"))
+        Assert.Equal("/srv/gravador", New clsConfig().fnObtemConfig("config", "CAMINHO"))
+    End Sub
+
+    <Fact>
     Public Sub Assistente_UsuarioNovoComPermissaoDeBaixar()
         Dim assistente As frmAssistente = Global.ModuloSupervisor85.My.MyProject.Forms.frmAssistente
         assistente.Show()
@@ -194,6 +215,16 @@ Public Class AssistenteTests
         Assert.Equal("5", banco.Consulta("select layout from config").Single())
         Assert.Empty(banco.Consulta("select id, idusuario, ramal, telefone, canal from tbAcRamal"))
         Assert.Empty(banco.Consulta("select id, idusuario, email, senha, smtp from tbEmail"))
+    End Sub
+
+    <Fact>
+    Public Sub ScriptDoSqlServer_CriaOArquivoNaPastaDoArquivoDeDados()
+        Dim script As String = IO.Path.Combine(banco.Pasta, "gn.sql")
+        IO.File.WriteAllText(script, "FILENAME = 'd:\lansaro\lansaro.mdf', FILENAME = 'd:\lansaro\lansaro_log.ldf'")
+        Dim assistente As frmAssistente = Global.ModuloSupervisor85.My.MyProject.Forms.frmAssistente
+        assistente.txtArquivoDeDados.Text = banco.Pasta & "\lansaro.mdf"
+        Assert.True(assistente.fnAlteraScript(script))
+        Assert.Equal("FILENAME = '" & banco.Pasta & "\lansaro.mdf', FILENAME = '" & banco.Pasta & "\lansaro_log.ldf'", IO.File.ReadAllText(script))
     End Sub
 
     <Fact>

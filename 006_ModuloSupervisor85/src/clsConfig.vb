@@ -18,9 +18,9 @@ Public Class clsConfig
             ' Section, key and value are all stored lowercased, so reads must lowercase their keys
             ' too.
             ini.WriteString(sessao.ToLower, item.ToLower, valor.ToLower)
-
-        Catch
             Return True
+        Catch
+            Return False
         End Try
 
 

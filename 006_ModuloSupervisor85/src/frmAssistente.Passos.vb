@@ -422,9 +422,9 @@ Partial Public Class frmAssistente
 
     Public Function fnAlteracaoArquivos() As Boolean
         If File.Exists(Application.StartupPath & "\gn.sql") Then
-            ' Here the text is treated as a folder. With no lansaro.mdf in it, the creation
-            ' script gn.sql runs. Otherwise the update script atScrp.sql runs.
-            If Not File.Exists(txtArquivoDeDados.Text & "\lansaro.mdf") Then
+            ' The text holds the data file's path. With no lansaro.mdf in its folder, the
+            ' creation script gn.sql runs. Otherwise the update script atScrp.sql runs.
+            If Not File.Exists(txtArquivoDeDados.Text.Substring(0, Math.Max(0, txtArquivoDeDados.Text.LastIndexOf("\"))) & "\lansaro.mdf") Then
                 ' fnAlteraScript rewrites the script file in place before oSql reads it.
                 If Me.fnAlteraScript(Application.StartupPath & "\gn.sql") Then
                     Try
@@ -472,10 +472,11 @@ Partial Public Class frmAssistente
     Public Function fnAlteraScript(ByVal localDoScript As String) As Boolean
         Try
             Dim caminhoDB As String
-            caminhoDB = txtArquivoDeDados.Text
-            ' Drops a trailing backslash so the appended "\lansaro.mdf" is not doubled:
-            ' "D:\dados\" gives "D:\dados\lansaro.mdf". Empty text makes Substring fail, and the
-            ' Catch returns False.
+            ' The data file's folder: "D:\dados\lansaro.mdf" gives "D:\dados".
+            caminhoDB = txtArquivoDeDados.Text.Substring(0, Math.Max(0, txtArquivoDeDados.Text.LastIndexOf("\")))
+            ' Drops a trailing backslash so the appended "\lansaro.mdf" is not doubled. A text with
+            ' no backslash gives an empty folder, which makes Substring fail, and the Catch
+            ' returns False.
             If caminhoDB.Substring(caminhoDB.Length - 1) = "\" Then
                 caminhoDB = caminhoDB.Substring(0, caminhoDB.Length - 1)
             End If

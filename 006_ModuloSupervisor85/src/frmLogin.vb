@@ -273,6 +273,8 @@ Public Class frmLogin
                         register = register & True & ")"
 
                         cmd2 = New OleDbCommand(register, conexaoAdmin)
+                        dr1 = cmd2.ExecuteReader()
+                        dr1.Close()
                     End Try
 
                     conexao.Close()
@@ -321,9 +323,12 @@ Public Class frmLogin
                         register = register & 1 & ","
                         register = register & 1 & ","
                         register = register & 1 & ","
+                        register = register & 1 & ","
                         register = register & 1 & ")"
 
                         cmd2 = New OleDbCommand(register, conexaoAdmin)
+                        dr1 = cmd2.ExecuteReader()
+                        dr1.Close()
                     End Try
 
                     conexao.Close()
